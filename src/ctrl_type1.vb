@@ -886,7 +886,7 @@ Public Class ctrl_type1
         Dim strRetPage As [String] = "Default HTML page on " + server + ":" + vbCrLf
         Do
             bytes = soc.Receive(RecvBytes, RecvBytes.Length, SocketFlags.None)
-            strRetPage = strRetPage & Text.Encoding.ASCII.GetString(RecvBytes, 0, bytes)
+            strRetPage = strRetPage & System.Text.Encoding.ASCII.GetString(RecvBytes, 0, bytes)
         Loop While bytes > 0
         Return strRetPage
 

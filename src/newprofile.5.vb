@@ -374,7 +374,7 @@ Sockets.ProtocolType.Tcp)
         s.Send(bytesSent, bytesSent.Length, SocketFlags.None)
 
         ' Receive the server home page content.
-        Dim bytes As [Integer]
+        Dim bytes As Integer
         Dim page As [String] = "Default HTML page on " + server + ":" + ControlChars.Cr + ControlChars.Lf
 
         ' The following will block until the page is transmitted.
