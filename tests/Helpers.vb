@@ -1,0 +1,154 @@
+Imports System.Threading
+
+''' <summary>
+''' Drives the program's windows from a test: pumps the message loop, answers the modal dialogs the
+''' program opens, and makes profiles through the program's own editor.
+''' </summary>
+Public Module Helpers
+    ''' <summary>The texts of the message boxes answered so far.</summary>
+    Public ReadOnly Asked As New List(Of String)
+
+    Public Sub Pump(ByVal ms As Integer)
+        Dim until As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop While DateTime.Now < until
+    End Sub
+
+    Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 15000) As Boolean
+        Dim until As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            If condition() Then Return True
+            Thread.Sleep(5)
+        Loop While DateTime.Now < until
+        Return False
+    End Function
+
+    Private Function FindButton(ByVal parent As Control, ByVal text As String) As Button
+        For Each c As Control In parent.Controls
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text AndAlso c.Visible Then Return c
+            Dim inner As Button = FindButton(c, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The next dialog (a message box or a form) that shows a button with this text gets it
+    ''' clicked; a message box's text is kept in Asked.
+    ''' </summary>
+    Public Sub Answer(ByVal buttonText As String, Optional ByVal inspect As Action(Of Form) = Nothing)
+        Dim t As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not f.Modal Then Continue For
+                                   Dim b As Button = FindButton(f, buttonText)
+                                   If b Is Nothing Then Continue For
+                                   t.Stop()
+                                   Dim field = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                   If field IsNot Nothing Then Asked.Add(CStr(field.GetValue(f)))
+                                   If inspect IsNot Nothing Then inspect(f)
+                                   b.PerformClick()
+                                   Return
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>A fresh folder: no settings, no profiles and no logs beside the program.</summary>
+    Public Sub FreshFolder()
+        ' Windows left open by a failed test go without their prompts.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+        For Each d As String In {"data", "profiles", "log", "backup"}
+            Dim p As String = Path.Combine(Application.StartupPath, d)
+            If Directory.Exists(p) Then Directory.Delete(p, True)
+        Next
+        Asked.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Starts the main window as the program does and continues the demo dialog, leaving the
+    ''' window open with its tiles laid out.
+    ''' </summary>
+    Public Function StartMain() As Form1
+        Dim main As Form1 = NetworkBXpress.My.MyProject.Forms.Form1
+        Answer("Continue demo")
+        main.Show()
+        Assert.True(WaitFor(Function() main.ToolStripDropDownButton1.Enabled), "the demo dialog was not continued")
+        Return main
+    End Function
+
+    Public Sub CloseMain(ByVal main As Form1)
+        Answer("Yes")
+        main.Close()
+        Pump(100)
+    End Sub
+
+    ''' <summary>Tiles laid out in the main window, in order.</summary>
+    Public Function Tiles(ByVal main As Form1) As List(Of ctrl_type1)
+        Dim holder As Control = main.SplitContainer_background01.Panel1.Controls.Cast(Of Control).Last
+        Return holder.Controls.Cast(Of GroupBox).Select(Function(g) CType(g.Controls(0), ctrl_type1)).ToList
+    End Function
+
+    ''' <summary>Opens the profile editor of this kind (web, lan, socket) in a window of its own.</summary>
+    Public Function OpenEditor(ByVal kind As String, Optional ByVal file As String = "") As newprofile
+        Dim host As New Form With {.Width = 800, .Height = 650}
+        Dim editor As New newprofile(kind)
+        If file.Length > 0 Then editor.get_profile_path = file
+        host.Controls.Add(editor)
+        host.Show()
+        Pump(50)
+        Return editor
+    End Function
+
+    ''' <summary>
+    ''' Saves a profile through the editor: a web page with its keywords, a ping target, or a host
+    ''' with its ports; every check runs each second and nothing is mailed unless asked.
+    ''' </summary>
+    Public Function MakeProfile(ByVal kind As String, ByVal name As String, ByVal target As String, Optional ByVal keywords As String = "keyword-that-never-appears", Optional ByVal ports As Integer() = Nothing, Optional ByVal activate As Boolean = True) As String
+        Dim e As newprofile = OpenEditor(kind)
+        Select Case kind
+            Case "web"
+                e.TextBox_profile_name.Text = name
+                e.TextBox_monitoring.Text = target
+                e.TextBox_event.Text = keywords
+            Case "lan"
+                e.TextBox_profile_name_ipaddress.Text = name
+                e.TextBox_ipaddress.Text = target
+            Case "socket"
+                e.TextBox_socket_profile_name.Text = name
+                e.TextBox_socket_ipaddress.Text = target
+                For Each p As Integer In If(ports, {80})
+                    e.TextBox_socket_port.Text = p.ToString
+                    InvokeLink(e, "LinkLabel_socket_add")
+                Next
+        End Select
+        e.ComboBox_every_seconds.Items.Insert(0, "1")
+        e.ComboBox_every_seconds.SelectedIndex = 0
+        e.ComboBox_socket_timeout.SelectedIndex = 0
+        e.ComboBox_ping_timeout.SelectedIndex = 0
+        e.ComboBox_test_timeout.SelectedIndex = 1
+        e.ComboBox_sendemail.SelectedItem = "False"
+        e.ComboBox_activate.SelectedItem = If(activate, "Activate", "Disable")
+        Dim file As String = String.Format("{0}{1}.xml", database.get_profile_path, name)
+        e.get_profile_path = file
+        Answer("OK")
+        Select Case kind
+            Case "web" : e.create_profile()
+            Case "lan" : e.create_profile_lan()
+            Case "socket" : e.create_profile_socket()
+        End Select
+        e.FindForm.Close()
+        Return file
+    End Function
+
+    ''' <summary>Clicks a link label of a control as a user does.</summary>
+    Public Sub InvokeLink(ByVal owner As Control, ByVal linkName As String)
+        Dim handler = owner.GetType.GetMethod(linkName & "_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        handler.Invoke(owner, {Nothing, Nothing})
+    End Sub
+End Module
