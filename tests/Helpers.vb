@@ -107,9 +107,9 @@ Public Module Helpers
 
     ''' <summary>
     ''' Saves a profile through the editor: a web page with its keywords, a ping target, or a host
-    ''' with its ports; every check runs each second and nothing is mailed unless asked.
+    ''' with its ports; every check runs each second (unless every_second is False) and nothing is mailed unless asked.
     ''' </summary>
-    Public Function MakeProfile(ByVal kind As String, ByVal name As String, ByVal target As String, Optional ByVal keywords As String = "keyword-that-never-appears", Optional ByVal ports As Integer() = Nothing, Optional ByVal activate As Boolean = True) As String
+    Public Function MakeProfile(ByVal kind As String, ByVal name As String, ByVal target As String, Optional ByVal keywords As String = "keyword-that-never-appears", Optional ByVal ports As Integer() = Nothing, Optional ByVal activate As Boolean = True, Optional ByVal every_second As Boolean = True) As String
         Dim e As newprofile = OpenEditor(kind)
         Select Case kind
             Case "web"
@@ -127,8 +127,10 @@ Public Module Helpers
                     InvokeLink(e, "LinkLabel_socket_add")
                 Next
         End Select
-        e.ComboBox_every_seconds.Items.Insert(0, "1")
-        e.ComboBox_every_seconds.SelectedIndex = 0
+        If every_second Then
+            e.ComboBox_every_seconds.Items.Insert(0, "1")
+            e.ComboBox_every_seconds.SelectedIndex = 0
+        End If
         e.ComboBox_socket_timeout.SelectedIndex = 0
         e.ComboBox_ping_timeout.SelectedIndex = 0
         e.ComboBox_test_timeout.SelectedIndex = 1
@@ -151,4 +153,21 @@ Public Module Helpers
         Dim handler = owner.GetType.GetMethod(linkName & "_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         handler.Invoke(owner, {Nothing, Nothing})
     End Sub
+End Module
+
+Public Module Finders
+    ''' <summary>Every control of this type below root, depth first.</summary>
+    Public Function FindAll(Of T As Control)(ByVal root As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In root.Controls
+            If TypeOf c Is T Then found.Add(c)
+            found.AddRange(FindAll(Of T)(c))
+        Next
+        Return found
+    End Function
+
+    ''' <summary>The profile editor most recently opened in a floating window of the main window.</summary>
+    Public Function OpenedEditor(ByVal main As Form1) As newprofile
+        Return FindAll(Of newprofile)(main).Last
+    End Function
 End Module
