@@ -109,7 +109,7 @@ Public Module Helpers
     ''' Saves a profile through the editor: a web page with its keywords, a ping target, or a host
     ''' with its ports; every check runs each second (unless every_second is False) and nothing is mailed unless asked.
     ''' </summary>
-    Public Function MakeProfile(ByVal kind As String, ByVal name As String, ByVal target As String, Optional ByVal keywords As String = "keyword-that-never-appears", Optional ByVal ports As Integer() = Nothing, Optional ByVal activate As Boolean = True, Optional ByVal every_second As Boolean = True) As String
+    Public Function MakeProfile(ByVal kind As String, ByVal name As String, ByVal target As String, Optional ByVal keywords As String = "keyword-that-never-appears", Optional ByVal ports As Integer() = Nothing, Optional ByVal activate As Boolean = True, Optional ByVal every_second As Boolean = True, Optional ByVal configure As Action(Of newprofile) = Nothing) As String
         Dim e As newprofile = OpenEditor(kind)
         Select Case kind
             Case "web"
@@ -136,6 +136,7 @@ Public Module Helpers
         e.ComboBox_test_timeout.SelectedIndex = 1
         e.ComboBox_sendemail.SelectedItem = "False"
         e.ComboBox_activate.SelectedItem = If(activate, "Activate", "Disable")
+        If configure IsNot Nothing Then configure(e)
         Dim file As String = String.Format("{0}{1}.xml", database.get_profile_path, name)
         e.get_profile_path = file
         Answer("OK")
