@@ -698,9 +698,9 @@ Public Class event_viewer
                 Dim settings As New XmlReaderSettings()
                 settings.ValidationType = ValidationType.None
                 settings.DtdProcessing = DtdProcessing.Parse
-                ' The DTD is parsed, but with no resolver no external entities or files are
-                ' fetched.
-                settings.XmlResolver = Nothing
+                ' The DTD is parsed, and the resolver fetches the entries file that its external
+                ' entity names.
+                settings.XmlResolver = New XmlUrlResolver()
 
 
                 ' The radio buttons share GroupBox1, so only one of these four branches runs.

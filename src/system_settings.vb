@@ -718,6 +718,11 @@ Public Class system_settings
 
             End While
 
+            'flush the rest of the buffer to file
+            Dim ioorest As New IO.StreamWriter(return_format_txt, True)
+            ioorest.Write(stb.ToString)
+            ioorest.Close()
+
             reader1.Close()
 
             Me.ShowProgress("geo", "done", "", "", "", "", "", "0")

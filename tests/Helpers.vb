@@ -7,6 +7,7 @@ Imports System.Threading
 Public Module Helpers
     ''' <summary>The texts of the message boxes answered so far.</summary>
     Public ReadOnly Asked As New List(Of String)
+    Private ReadOnly pending As New List(Of Windows.Forms.Timer)
 
     Public Sub Pump(ByVal ms As Integer)
         Dim until As DateTime = DateTime.Now.AddMilliseconds(ms)
@@ -41,8 +42,10 @@ Public Module Helpers
     ''' </summary>
     Public Sub Answer(ByVal buttonText As String, Optional ByVal inspect As Action(Of Form) = Nothing)
         Dim t As New Windows.Forms.Timer With {.Interval = 50}
+        pending.Add(t)
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                               ' A file dialog's window is not among the open forms; it is the active one.
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Concat({Form.ActiveForm}).Where(Function(x) x IsNot Nothing).ToList
                                    If Not f.Modal Then Continue For
                                    Dim b As Button = FindButton(f, buttonText)
                                    If b Is Nothing Then Continue For
@@ -59,11 +62,13 @@ Public Module Helpers
 
     ''' <summary>A fresh folder: no settings, no profiles and no logs beside the program.</summary>
     Public Sub FreshFolder()
-        ' Windows left open by a failed test go without their prompts.
+        ' Answers not taken and windows left open by an earlier test go, without their prompts.
+        pending.ForEach(Sub(t) t.Stop())
+        pending.Clear()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
-        For Each d As String In {"data", "profiles", "log", "backup"}
+        For Each d As String In {"data", "profiles", "elsewhere", "backup"}
             Dim p As String = Path.Combine(Application.StartupPath, d)
             If Directory.Exists(p) Then Directory.Delete(p, True)
         Next
@@ -148,6 +153,13 @@ Public Module Helpers
         e.FindForm.Close()
         Return file
     End Function
+
+    ''' <summary>The next file dialog gets this file name and its Open or Save button clicked.</summary>
+    Public Sub PickFile(ByVal buttonText As String, ByVal file As String)
+        Answer(buttonText, Sub(f)
+                               FindAll(Of ComboBox)(f).First(Function(c) c.GetType Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                           End Sub)
+    End Sub
 
     ''' <summary>Clicks a link label of a control as a user does.</summary>
     Public Sub InvokeLink(ByVal owner As Control, ByVal linkName As String)
