@@ -42,7 +42,8 @@ Public Class Form1
     End Enum
 
 
-    Private Sub MainWindow_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    ' Shown too: a Resize can come before the panels are laid out (under Mono it does).
+    Private Sub MainWindow_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize, MyBase.Shown
         resize_bottom_control()
     End Sub
     Sub resize_bottom_control()

@@ -18,6 +18,10 @@ Public Class StartTests
         Assert.False(main.ToolStripDropDownButton1.Enabled)
         Assert.True(WaitFor(Function() dialog_opened <> Nothing))
         Assert.InRange((dialog_opened - started).TotalSeconds, 1.9, 6)
+        ' The menu strip stands centred in the bottom panel, every menu in reach.
+        Dim bottom As Control = main.SplitContainer_background01.Panel2
+        Assert.InRange(main.ToolStrip_bottomCtrl.Left, 0, bottom.Width - main.ToolStrip_bottomCtrl.Width)
+        Assert.InRange(main.ToolStrip_bottomCtrl.Left * 2 + main.ToolStrip_bottomCtrl.Width, bottom.Width - 2, bottom.Width + 2)
         CloseMain(main)
     End Sub
 
