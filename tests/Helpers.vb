@@ -10,11 +10,7 @@ Public Module Helpers
     Private ReadOnly pending As New List(Of Windows.Forms.Timer)
 
     Public Sub Pump(ByVal ms As Integer)
-        Dim until As DateTime = DateTime.Now.AddMilliseconds(ms)
-        Do
-            Application.DoEvents()
-            Thread.Sleep(5)
-        Loop While DateTime.Now < until
+        WaitFor(Function() False, ms)
     End Sub
 
     Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 15000) As Boolean
@@ -100,10 +96,9 @@ Public Module Helpers
     End Function
 
     ''' <summary>Opens the profile editor of this kind (web, lan, socket) in a window of its own.</summary>
-    Public Function OpenEditor(ByVal kind As String, Optional ByVal file As String = "") As newprofile
+    Public Function OpenEditor(ByVal kind As String) As newprofile
         Dim host As New Form With {.Width = 800, .Height = 650}
         Dim editor As New newprofile(kind)
-        If file.Length > 0 Then editor.get_profile_path = file
         host.Controls.Add(editor)
         host.Show()
         Pump(50)
