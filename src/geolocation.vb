@@ -111,9 +111,9 @@ Public Class geolocation
     Private Sub LinkLabel_get_ipv4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_get_ipv4.LinkClicked
         Try
             Dim ip_list_from_host As String = GetIpAddress_details.getipaddress_fromhost(TextBox_target.Text)
-            ' Entries are split on carriage return alone, so a following line feed stays in the
-            ' entry. The copy and geodata handlers trim the selected item before use.
-            Dim ip() As String = ip_list_from_host.Split(Chr(13))
+            ' Entries are split on line feed, so a preceding carriage return stays in the entry.
+            ' The copy and geodata handlers trim the selected item before use.
+            Dim ip() As String = ip_list_from_host.Split(Chr(10))
             With ComboBox_iplist
                 .Items.Clear()
                 For Each ip2 As String In ip

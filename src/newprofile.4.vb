@@ -31,7 +31,7 @@ Partial Public Class newprofile
         End With
 
         '-==========================================================================================================-
-        Dim array_email As String() = TextBox_smtp_email_recipient.Text.Trim.Split(vbCrLf)
+        Dim array_email As String() = TextBox_smtp_email_recipient.Text.Trim.Split(vbLf)
         Dim str_email As String
         If array_email.Count <> -1 Then
             For Each str_email In array_email
@@ -399,9 +399,9 @@ Partial Public Class newprofile
             .Columns.Add("event", System.Type.GetType("System.String"))
         End With
 
-        ' This is the same CR-only split as for the recipients, and the per-line Trim strips the
-        ' leftover LF. A blank events box saves a single row with an empty event.
-        For Each val_event As String In TextBox_event.Text.Trim.Split(vbCrLf)
+        ' This is the same LF split as for the recipients, and the per-line Trim strips a
+        ' leftover CR. A blank events box saves a single row with an empty event.
+        For Each val_event As String In TextBox_event.Text.Trim.Split(vbLf)
             Dim dtr_event As DataRow = dtt_event.NewRow
             dtr_event("event") = val_event.Trim
             dtt_event.Rows.Add(dtr_event)

@@ -297,7 +297,7 @@ Public Class system_settings
         End With
 
         'Read string line by line and Store into array.
-        Dim lines As String() = Me.TextBox_smtp_email_recipient.Text.Trim.Split(Constants.vbCr)
+        Dim lines As String() = Me.TextBox_smtp_email_recipient.Text.Trim.Split(Constants.vbLf)
 
         'Iterate around array and store each line.
         Dim li As Integer = lines.Count()

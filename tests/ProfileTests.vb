@@ -117,6 +117,29 @@ Public Class ProfileTests
         CloseMain(main)
     End Sub
 
+    Private Function Rows(ByVal file As String, ByVal table As String) As String()
+        Dim ds As New DataSet
+        ds.ReadXml(file)
+        Return ds.Tables(table).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray
+    End Function
+
+    <Fact>
+    Public Sub Events_and_recipients_typed_on_lines_save_a_row_each_and_stay_so_after_edit()
+        FreshFolder()
+        Directory.CreateDirectory(database.get_profile_path)
+        ' Typed text ends its lines with LF alone under Mono.
+        Dim saved As String = MakeProfile("web", "lines", "http://127.0.0.1:1/", keywords:="server error" & vbLf & "keyword-ok", activate:=False, every_second:=False,
+                                          configure:=Sub(e) e.TextBox_smtp_email_recipient.Text = "ops@example.test" & vbLf & "dev@example.test")
+        Assert.Equal({"server error", "keyword-ok"}, Rows(saved, "events"))
+        Assert.Equal({"ops@example.test", "dev@example.test"}, Rows(saved, "smtp_recipient"))
+        Dim main As Form1 = StartMain()
+        Tiles(main).Single.EditProfileToolStripMenuItem.PerformClick()
+        Assert.Equal("your profile is safe.", Save(OpenedEditor(main)))
+        Assert.Equal({"server error", "keyword-ok"}, Rows(saved, "events"))
+        Assert.Equal({"ops@example.test", "dev@example.test"}, Rows(saved, "smtp_recipient"))
+        CloseMain(main)
+    End Sub
+
     <Fact>
     Public Sub Delete_asks_then_removes_the_file_and_disables_the_tile()
         FreshFolder()
