@@ -14,8 +14,8 @@ Public Class ctrl_type1
     ''' downtime, and UpdateUI and process_email use it to decide on alerts.
     ''' </summary>
     Dim status_error As Boolean
-    Dim total_duration_uptime As String
-    Dim total_duration_downtime As String
+    Dim total_duration_uptime As String = ""
+    Dim total_duration_downtime As String = ""
     Dim total_failure_counter As Integer
     Dim total_check_counter As Integer
     ''' <summary>

@@ -753,9 +753,7 @@ Public Class event_viewer
                     sr.Close()
                 End If
 
-                ' Shows the highest row index, which is one less than the row count. 250 rows read
-                ' as 249, and an empty result reads as -1.
-                ToolStripLabel_log_total_rows.Text = database.digit_style(ds_full_log_cache_table.Rows.Count - 1)
+                ToolStripLabel_log_total_rows.Text = database.digit_style(ds_full_log_cache_table.Rows.Count)
 
                 datatable_reset_page()
                 ListView_Log_page.BeginUpdate()
@@ -953,15 +951,13 @@ Public Class event_viewer
 
     End Sub
     ''' <summary>
-    ''' Writes pipe-separated values with a trailing pipe on every line. Nothing here catches
-    ''' exceptions, and an empty table makes First throw before the file is opened.
+    ''' Writes pipe-separated values with a trailing pipe on every line. Errors here are
+    ''' swallowed, and an empty table makes First throw before the file is opened.
     ''' </summary>
     Sub export_txt(ByVal spath As String)
 
 
         Try
-        Catch ex As Exception
-        End Try
 
         Dim html_str As New Text.StringBuilder
 
@@ -998,6 +994,8 @@ Public Class event_viewer
 
         sw.Flush()
         sw.Close()
+        Catch ex As Exception
+        End Try
 
     End Sub
 #End Region

@@ -965,6 +965,7 @@ Partial Class system_settings
         Me.GroupBox1.TabIndex = 19
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Database - not in use"
+        Me.GroupBox1.Visible = False
         '
         'Label_geo_status
         '

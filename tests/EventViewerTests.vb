@@ -51,7 +51,7 @@ Public Class EventViewerTests
         Assert.Equal({"current", archive.Replace("-", ":")}, viewer.ToolStripComboBox_log_db.Items.Cast(Of String).OrderBy(Function(s) s.Length).ToArray)
         viewer.ToolStripComboBox_log_db.SelectedItem = "current"
         viewer.ToolStripButton_load_log.PerformClick()
-        Assert.Equal("299", viewer.ToolStripLabel_log_total_rows.Text)
+        Assert.Equal("300", viewer.ToolStripLabel_log_total_rows.Text)
         Dim message As Integer = Column(viewer, "message")
         Dim page0 = Shown(viewer)
         Assert.Equal("entry 299", page0.Last.SubItems(message).Text)
@@ -84,7 +84,8 @@ Public Class EventViewerTests
     End Function
 
     Private Function LastRow(ByVal viewer As event_viewer) As Integer
-        Return CInt(If(viewer.ToolStripLabel_log_total_rows.Text = "", "0", viewer.ToolStripLabel_log_total_rows.Text))
+        ' The label shows the row count; the last row's index is one less.
+        Return CInt(If(viewer.ToolStripLabel_log_total_rows.Text = "", "0", viewer.ToolStripLabel_log_total_rows.Text)) - 1
     End Function
 
     <Fact>
@@ -142,6 +143,16 @@ Public Class EventViewerTests
         Assert.Equal("monitoring_type|profile_name|source|datetime|status_code|event|message|", lines(0))
         Assert.Equal(4, lines.Length)
         Assert.EndsWith("|red|WebRequest|entry 10|", lines(2))
+
+        ' An empty view exported to .txt writes nothing and throws nothing.
+        viewer.DateTimePicker_filter_04.Value = first_entry.AddMinutes(-1)
+        viewer.ToolStripButton_load_log.PerformClick()
+        Assert.Equal("", viewer.ToolStripLabel_log_total_rows.Text)
+        Dim empty_view As String = Path.Combine(Path.GetTempPath, "view_" & Guid.NewGuid.ToString("N") & ".txt")
+        PickFile("Save", empty_view)
+        viewer.ToolStripButton_export.PerformClick()
+        Assert.False(File.Exists(empty_view))
+        Assert.True(viewer.Visible)
         viewer.Dispose()
     End Sub
 

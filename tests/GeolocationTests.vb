@@ -1,9 +1,11 @@
 ''' <summary>Job 15: the geolocation window.</summary>
 Public Class GeolocationTests
 
-    Private Function OpenWindow(ByVal main As Form1) As geolocation
-        main.GeoLocationToolStripMenuItem.PerformClick()
-        Return Application.OpenForms.OfType(Of geolocation).Single
+    ''' <summary>The menu item stays hidden, so the window is opened as its handler opens it.</summary>
+    Private Function OpenWindow() As geolocation
+        Dim window As New geolocation
+        window.Show()
+        Return window
     End Function
 
     Private Function Row(ByVal list As ListView) As String()
@@ -14,7 +16,7 @@ Public Class GeolocationTests
     Public Sub A_host_gives_its_addresses_and_an_address_is_looked_up_in_the_shipped_file()
         FreshFolder()
         Dim main As Form1 = StartMain()
-        Dim window As geolocation = OpenWindow(main)
+        Dim window As geolocation = OpenWindow()
         window.TextBox_target.Text = "http://localhost/page"
         Assert.Equal("localhost", window.TextBox_target.Text)
         InvokeLink(window, "LinkLabel_get_ipv4")

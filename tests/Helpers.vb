@@ -158,7 +158,16 @@ Public Module Helpers
 
     ''' <summary>Clicks a link label of a control as a user does.</summary>
     Public Sub InvokeLink(ByVal owner As Control, ByVal linkName As String)
-        Dim handler = owner.GetType.GetMethod(linkName & "_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        InvokeHandler(owner, linkName & "_LinkClicked")
+    End Sub
+
+    ''' <summary>Clicks a button in a group the program keeps hidden, through its handler.</summary>
+    Public Sub InvokeClick(ByVal owner As Control, ByVal buttonName As String)
+        InvokeHandler(owner, buttonName & "_Click")
+    End Sub
+
+    Private Sub InvokeHandler(ByVal owner As Control, ByVal handlerName As String)
+        Dim handler = owner.GetType.GetMethod(handlerName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         handler.Invoke(owner, {Nothing, Nothing})
     End Sub
 End Module

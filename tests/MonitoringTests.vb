@@ -121,6 +121,7 @@ Public Class MonitoringTests
         Dim entries As String = File.ReadAllText(LogFolder() & "logfile_entries.txt")
         Assert.StartsWith("<event_log>", entries)
         Assert.Contains("<profile_name>loopback</profile_name>", entries)
+        Assert.Contains("task loaded", entries)
         Assert.Contains("<monitoring_type>lan</monitoring_type>", entries)
         Assert.DoesNotContain("<ctrl_id>", entries)
         Assert.Contains("&events;", File.ReadAllText(LogFolder() & "logfile.xml"))

@@ -14,6 +14,7 @@ Public Class SettingsTests
                          Assert.Equal(database.get_data_path & "log\", settings.Label_log_file_location.Text)
                          settings.Log_folder(elsewhere)
                          settings.TextBox_smtphostname.Text = "mail.example.test"
+                         settings.TextBox_smtp_email_recipient.Text = "ops@example.test" & vbLf & "dev@example.test"
                          settings.ComboBox_proxy_enable.SelectedItem = "True"
                          settings.TextBox_proxy_address.Text = "http://proxy.example.test"
                      End Sub)
@@ -21,6 +22,7 @@ Public Class SettingsTests
         Dim saved As New DataSet
         saved.ReadXml(database.get_data_path & "system_settings.xml")
         Assert.Equal(elsewhere & "log\", saved.Tables("log_event").Rows(0)("log_location"))
+        Assert.Equal({"ops@example.test", "dev@example.test"}, saved.Tables("smtp_recipient").Rows.Cast(Of DataRow).Select(Function(r) r("email")).ToArray)
         Assert.True(WaitFor(Function() File.Exists(elsewhere & "log\logfile_entries.txt")))
 
         main.ToolStripMenuItem_newprofile.PerformClick()
@@ -57,7 +59,7 @@ Public Class SettingsTests
         settings.show_panel_dialog(3)
         PickFile("Open", csv)
         Answer("Yes")
-        settings.Button_update_geolocation_db.PerformClick()
+        InvokeClick(settings, "Button_update_geolocation_db")
         Return settings
     End Function
 
@@ -99,12 +101,12 @@ Public Class SettingsTests
         settings.Show()
         settings.show_panel_dialog(3)
         Answer("Yes")
-        settings.Button_geo_backup.PerformClick()
+        InvokeClick(settings, "Button_geo_backup")
         Assert.Equal("txt", File.ReadAllText(Beside("backup\ip4_city_lat_lng.txt")))
         File.WriteAllText(Beside("ip4_city_lat_lng.xml"), "broken")
         File.Delete(Beside("ip4_city_lat_lng.txt"))
         Answer("Yes")
-        settings.Button_geo_restore.PerformClick()
+        InvokeClick(settings, "Button_geo_restore")
         Assert.Equal("xml", File.ReadAllText(Beside("ip4_city_lat_lng.xml")))
         Assert.Equal("txt", File.ReadAllText(Beside("ip4_city_lat_lng.txt")))
         settings.Dispose()

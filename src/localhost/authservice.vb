@@ -1,5 +1,3 @@
-Imports System.Net
-
 Namespace localhost
     ''' <summary>
     ''' Client of the licence auth service (an .asmx web service, HTTP POST binding) whose URL is
@@ -9,7 +7,7 @@ Namespace localhost
         Public Property Url As String = My.Settings.NetworkBXpress_localhost_authservice
 
         Public Function activate(ByVal key As String) As String
-            Using client As New WebClient
+            Using client As New Net.WebClient
                 Dim values As New Specialized.NameValueCollection
                 values.Add("key", key)
                 Dim answer As Byte() = client.UploadValues(String.Format("{0}/activate", Url), values)
