@@ -258,8 +258,8 @@ Public Class Form1
         ' ctrl_id would share one row.
         If Not listview_ctrl.Items.ContainsKey(get_datatable_value(ds_report.Tables("report"), "ctrl_id")) Then
             item = New ListViewItem((get_datatable_value(ds_report.Tables("report"), "ctrl_id")))
-            ' A new row always gets the "up" icon and only takes a colour for yellow, red or blue.
-            ' The False icon and the WhiteSmoke reset are only applied from the second report on.
+            ' A new row gets the "up" icon, and the "down" one below for yellow or red. The
+            ' WhiteSmoke reset is only applied from the second report on.
             item.ImageIndex = get_status_index(True, get_datatable_value(ds_report.Tables("report"), "monitoring_type"))
 
             item.Name = (get_datatable_value(ds_report.Tables("report"), "ctrl_id"))
@@ -287,8 +287,10 @@ Public Class Form1
 
             If status_code = "yellow" Then
                 item.BackColor = Color.LightYellow
+                item.ImageIndex = get_status_index(False, get_datatable_value(ds_report.Tables("report"), "monitoring_type"))
             ElseIf status_code = "red" Then
                 item.BackColor = Color.LightPink
+                item.ImageIndex = get_status_index(False, get_datatable_value(ds_report.Tables("report"), "monitoring_type"))
             ElseIf status_code = "blue" Then
                 item.BackColor = Color.LightBlue
             End If
@@ -457,6 +459,7 @@ Public Class Form1
         AddHandler ctrl1.state, AddressOf ctrl_state
         groupbox1.Controls.Add(ctrl1)
         holding_panel.Controls.Add(groupbox1)
+        holding_panel.Height = current_y_location + ctrl_h + padding_width
         current_x_location = current_x_location + ctrl_w + padding_width
         current_state_created = current_state_created + 1
     End Sub
@@ -781,7 +784,7 @@ Public Class Form1
     End Sub
     Private Sub FlowLayout_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs)
         If drag Then
-            If TypeOf (sender) Is Panel Then
+            If TypeOf (sender) Is Panel AndAlso Not TypeOf (sender) Is FlowLayoutPanel Then
 
                 CType(sender, Panel).Parent.Top = Cursor.Position.Y - mousey
                 CType(sender, Panel).Parent.Left = Cursor.Position.X - mousex

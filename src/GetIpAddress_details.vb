@@ -76,9 +76,9 @@ Public Class GetIpAddress_details
         Dim ipv4address As String = ""
         Try
             Dim s As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(weburls)
-            ' Takes the third address (index 2). With fewer than three, the exception is swallowed
-            ' and an empty string is returned.
-            ipv4address = s.AddressList.GetValue(2).ToString
+            ' Takes the first IPv4 address. With none, the exception is swallowed and an empty
+            ' string is returned.
+            ipv4address = s.AddressList.First(Function(a) a.AddressFamily = AddressFamily.InterNetwork).ToString
         Catch ex As Exception
 
         End Try
@@ -88,8 +88,8 @@ Public Class GetIpAddress_details
     Public Shared Function getlocalhostnameipaddress() As String
         Dim ipv4address As String = ""
         Try
-            ' Same index-2 rule as getwebhostnametoipaddress.
-            ipv4address = hostInfo.AddressList.GetValue(2).ToString
+            ' Same first-IPv4 rule as getwebhostnametoipaddress.
+            ipv4address = hostInfo.AddressList.First(Function(a) a.AddressFamily = AddressFamily.InterNetwork).ToString
         Catch ex As Exception
 
         End Try

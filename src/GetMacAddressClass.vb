@@ -37,7 +37,8 @@ Public Class GetMacAddressClass
             Dim byteMacAddr() As Byte = New Byte(5) {}
 
             Dim lngAddrLen As Integer = byteMacAddr.Length
-            SendARP(IPv4AddressBytesToInteger(ipaTarget), 0, byteMacAddr, lngAddrLen)
+            Dim arp_result As Integer = SendARP(IPv4AddressBytesToInteger(ipaTarget), 0, byteMacAddr, lngAddrLen)
+            If arp_result <> 0 Then Throw New System.ComponentModel.Win32Exception(arp_result)
 
             ' BitConverter writes hyphen-separated pairs, such as "00-1A-2B-3C-4D-5E", which
             ' string_filter turns into colons.

@@ -1,9 +1,8 @@
 Public Class IntHexBin_converter
     Public Shared Function IntToBin(i As Integer) As String
-        ' The binary digits are read back as a decimal Int32 and padded to at least four digits: 5
-        ' -> "101" -> "0101". Only 0 to 1023 fit. Larger or negative values throw
-        ' OverflowException.
-        Return String.Format("{0:0000}", CType(Convert.ToString(i, 2), Int32))
+        ' The binary digits are padded to at least four: 5 -> "101" -> "0101". Negatives give
+        ' two's complement, as IntToHex does.
+        Return Convert.ToString(i, 2).PadLeft(4, "0"c)
     End Function
 
     Public Shared Function IntToHex(i As Integer) As String
@@ -21,8 +20,7 @@ Public Class IntHexBin_converter
 
     Public Shared Function HexToBin(hex As String) As String
         Dim inty As Integer = HexToInt(hex)
-        ' Same 0 to 1023 limit as IntToBin.
-        Return String.Format("{0:0000}", CType(Convert.ToString(inty, 2), Int32))
+        Return IntToBin(inty)
     End Function
 
     Public Shared Function BinToHex(bin As String) As String

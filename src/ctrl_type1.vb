@@ -83,9 +83,10 @@ Public Class ctrl_type1
     ''' <summary>
     ''' Yellow and red set status_error and add one to both failure counters. Normal clears
     ''' status_error. Blue only changes the colour and leaves status_error and the counters as they
-    ''' were.
+    ''' were. A call from a check's thread runs on the UI thread, which owns BackColor.
     ''' </summary>
     Public Sub state_color(ByVal state As data_color_state)
+        If InvokeRequired Then Invoke(New Action(Of data_color_state)(AddressOf state_color), state) : Return
         Select Case state
             Case data_color_state.normal
                 status_error = False
@@ -383,11 +384,11 @@ Public Class ctrl_type1
     ''' <summary>
     ''' proxy_method "1" to "4" pick the setup, and "2" and "4" bypass local addresses. Any other
     ''' method, or proxy_config_user False, returns a WebProxy with no address. The address comes
-    ''' from the task's monitoring_url.
+    ''' from the proxy's proxy_address.
     ''' </summary>
     Public Function get_webproxy() As WebProxy
         Dim port As Integer = Nothing
-        Dim taskUrl As String = database.get_datatable_value(ds.Tables("task"), "monitoring_url")
+        Dim taskUrl As String = database.get_datatable_value(ds.Tables("proxy"), "proxy_address")
         Dim bypassproxy As Boolean = True
         Dim easyproxy As New WebProxy
 
@@ -526,7 +527,7 @@ Public Class ctrl_type1
     ''' scans the body for event keywords, which can turn a passing request red.
     ''' </summary>
     Public Sub nav_web()
-        total_check_counter += 1
+        Threading.Interlocked.Increment(total_check_counter)
 
         Dim dateNow As DateTime = System.DateTime.Now  ' what time now
         Dim RESPONSE_STREAM As Stream
@@ -640,7 +641,7 @@ Public Class ctrl_type1
     ''' and 0 or a negative value gives an empty buffer.
     ''' </summary>
     Public Sub nav_ping()
-        total_check_counter += 1
+        Threading.Interlocked.Increment(total_check_counter)
         Dim dateNow As DateTime = System.DateTime.Now  ' what time now
 
         Dim profile_name As String = database.get_datatable_value(ds.Tables("task"), "profile_name")
@@ -668,10 +669,10 @@ Public Class ctrl_type1
             Dim reply As System.Net.NetworkInformation.PingReply = pingMe.Send(monitoring_url, time_out, buffer, pingoptions)
             If reply.Status = Net.NetworkInformation.IPStatus.Success Then
                 Dim responesText As String = ""
-                ' A ":" in the target is taken as an IPv6 literal, so IPv6 address flags are
-                ' reported. The other branch reads reply.Options.Ttl, which is filled for IPv4
-                ' replies.
-                If monitoring_url.Contains(":") = True Then
+                ' A ":" in the target, or a reply without options as from a host name that
+                ' resolved to IPv6, is taken as IPv6, so IPv6 address flags are reported. The
+                ' other branch reads reply.Options.Ttl, which is filled for IPv4 replies.
+                If monitoring_url.Contains(":") = True OrElse reply.Options Is Nothing Then
                     responesText = String.Format("BYTES={0} TIME={1}ms, LinkLocal={2} ScopeID={3} Multicast={4} SiteLocal={5} Teredo={6}, {7}", reply.Buffer.Length.ToString, reply.RoundtripTime, reply.Address.IsIPv6LinkLocal, reply.Address.ScopeId, reply.Address.IsIPv6Multicast, reply.Address.IsIPv6SiteLocal, reply.Address.IsIPv6Teredo, monitoring_url)
                 Else
                     responesText = String.Format("{0},{1} BYTES={2} TIME={3}ms TTL={4}", monitoring_url, reply.Address.ToString, reply.Buffer.Length, reply.RoundtripTime, reply.Options.Ttl)
@@ -699,7 +700,7 @@ Public Class ctrl_type1
     End Sub
 
     Public Sub nav_socket()
-        total_check_counter += 1
+        Threading.Interlocked.Increment(total_check_counter)
         Dim dateNow As DateTime = System.DateTime.Now
         Dim isHostname As Boolean   ' hostname or ipaddress?
         Dim profile_name As String = database.get_datatable_value(ds.Tables("task"), "profile_name")
@@ -894,7 +895,7 @@ Public Class ctrl_type1
 
     ''' <summary>
     ''' Elapsed time since point, built from the Seconds and Milliseconds parts only. Whole minutes
-    ''' and above are not included.
+    ''' and above are not included. Milliseconds are written with three digits.
     ''' </summary>
     Public Function get_time_span(ByVal point As DateTime) As String
         Dim t2 As DateTime
@@ -903,12 +904,12 @@ Public Class ctrl_type1
         Dim t3 As TimeSpan
         Dim final_time As DateTime
 
-        t1 = DateTime.Parse(point)
+        t1 = point
         t2 = System.DateTime.Now
-        t3 = DateTime.Parse(t2).Subtract(t1).Duration()
+        t3 = t2.Subtract(t1).Duration()
         final_time = New DateTime(t3.Ticks)
 
-        get_time_span = String.Format("{0}.{1}", t3.Seconds, t3.Milliseconds)
+        get_time_span = String.Format("{0}.{1:000}", t3.Seconds, t3.Milliseconds)
     End Function
 
     ''' <summary>
@@ -1091,6 +1092,7 @@ Public Class ctrl_type1
         Finally
             message.Dispose()
             message = Nothing
+            smtp.Dispose()
             smtp = Nothing
         End Try
         Return result

@@ -180,6 +180,10 @@ Public Class database
             Dim FilePermObj As System.Security.CodeAccessPermission
             FilePermObj = New System.Security.Permissions.FileIOPermission(access, fullpath)
             FilePermObj.Demand()
+            ' The demand passes in full trust whatever the folder's rights, so a file is written
+            ' there and removed as it closes.
+            IO.Directory.CreateDirectory(fullpath)
+            IO.File.Create(IO.Path.Combine(fullpath, IO.Path.GetRandomFileName), 1, IO.FileOptions.DeleteOnClose).Close()
             Return True
         Catch
             Return False
@@ -431,7 +435,7 @@ Public Class database
                     If xmlStringReader.Name.ToLower <> "newdataset" Then
                         If xmlStringReader.Name.ToLower <> "ctrl_id" Then
                             If xmlStringReader.Name.ToLower <> "report" Then
-                                Dim _str_toWrite As String = String.Format("   <{0}>{1}</{0}>", check_string(xmlStringReader.Name), check_string(xmlStringReader.ReadString))
+                                Dim _str_toWrite As String = String.Format("   <{0}>{1}</{0}>", check_string(xmlStringReader.Name), check_string(Security.SecurityElement.Escape(xmlStringReader.ReadString)))
                                 _str.AppendLine(_str_toWrite)
                             End If
                         End If
@@ -462,9 +466,11 @@ Public Class database
         ' The log XML holds only a DTD whose external entity pulls in the entries text file, so
         ' &events; is expanded only when DTDs are parsed.
         settings.DtdProcessing = DtdProcessing.Parse '<-- very important
+        settings.CloseInput = True
+        settings.XmlResolver = New XmlUrlResolver()
         ' FileShare.ReadWrite lets the log be read while the entries file is being appended.
         Dim reader3 = New StreamReader(New FileStream(String.Format("{0}\{1}", spath, file_name),
-                                                     FileMode.Open, FileAccess.Read, FileShare.ReadWrite), System.Text.Encoding.Unicode)
+                                                     FileMode.Open, FileAccess.Read, FileShare.ReadWrite), System.Text.Encoding.UTF8)
 
         Using reader = XmlReader.Create(reader3, settings)
             Dim xmlDocument__ As XDocument = XDocument.Load(reader)
@@ -497,8 +503,10 @@ Public Class database
         Dim settings = New XmlReaderSettings()
         settings.ValidationType = ValidationType.None
         settings.DtdProcessing = DtdProcessing.Parse '<-- very important
+        settings.CloseInput = True
+        settings.XmlResolver = New XmlUrlResolver()
         Dim reader3 = New StreamReader(New FileStream(String.Format("{0}\{1}", spath, file_name),
-                                                     FileMode.Open, FileAccess.Read, FileShare.ReadWrite), System.Text.Encoding.Unicode)
+                                                     FileMode.Open, FileAccess.Read, FileShare.ReadWrite), System.Text.Encoding.UTF8)
 
         Using reader = XmlReader.Create(reader3, settings)
             Dim xmlDocument__ As XDocument = XDocument.Load(reader)

@@ -698,6 +698,7 @@ Public Class event_viewer
                 Dim settings As New XmlReaderSettings()
                 settings.ValidationType = ValidationType.None
                 settings.DtdProcessing = DtdProcessing.Parse
+                settings.CloseInput = True
                 ' The DTD is parsed, and the resolver fetches the entries file that its external
                 ' entity names.
                 settings.XmlResolver = New XmlUrlResolver()

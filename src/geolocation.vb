@@ -145,7 +145,7 @@ Public Class geolocation
     Private Sub LinkLabel_map02_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_map02.LinkClicked
         Try
             If ComboBox_iplist.Items.Count <> -1 Then
-                Dim ipaddress As String = ComboBox_iplist.SelectedItem.ToString
+                Dim ipaddress As String = ComboBox_iplist.SelectedItem.ToString.Trim
                 Dim urlmaxmind As String = mapurl_external.Replace("<ipaddress>", ipaddress)
                 Process.Start(urlmaxmind)
             End If
@@ -406,8 +406,8 @@ Public Class geolocation
     End Structure
 
     ''' <summary>
-    ''' Streams the file with XmlReader instead of loading it whole. Returns the element read at the
-    ''' matching ipcode, or Nothing when none matches or when any exception occurs (after showing
+    ''' Streams the file with XmlReader instead of loading it whole. Returns the data element whose
+    ''' ipcode matches, or Nothing when none matches or when any exception occurs (after showing
     ''' its message).
     ''' </summary>
     Public Function search_huge_xml() As System.Xml.Linq.XElement
@@ -420,16 +420,16 @@ Public Class geolocation
         Dim settings As XmlReaderSettings = New XmlReaderSettings()
         settings.ValidationType = ValidationType.None
         settings.DtdProcessing = DtdProcessing.Parse
-        ' With no resolver, external resources referenced by the document are not fetched.
-        settings.XmlResolver = Nothing
+        ' The resolver fetches the data file that the document's external entity names.
+        settings.XmlResolver = New XmlUrlResolver()
         Dim sr As New IO.StreamReader(New IO.FileStream(String.Format("{0}\{1}", Application.StartupPath, "ip4_city_lat_lng.xml"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite))
         Try
             Using reader As XmlReader = XmlReader.Create(sr, settings)
                 While (reader.Read())
                     If (reader.NodeType = XmlNodeType.Element And reader.NodeType <> XmlNodeType.EndElement) _
-                        AndAlso (reader.Name.Trim().Length <> -1) AndAlso (reader.Name.ToLower = "ipcode" And reader.ReadString() = ipv4code) Then
+                        AndAlso (reader.Name.Trim().Length <> -1) AndAlso (reader.Name.ToLower = "data") Then
                         Dim v As Xml.Linq.XElement = TryCast(XNode.ReadFrom(reader), XElement)
-                        If Not v Is Nothing Then
+                        If Not v Is Nothing AndAlso CStr(v.Element("ipcode")).Trim = ipv4code Then
                             d_xml = v
                             Exit While
                         End If
@@ -467,7 +467,7 @@ Public Class geolocation
         Dim item As New ListViewItem(ipv4)
         item.SubItems.Add(ipv4code)
 
-        ' Every matching data element adds its children to the same item created above.
+        ' The first matching data element fills the item created above, after its ipcode.
         Dim query = From c In x.Descendants("data") Where c.Element("ipcode") = ipv4code Select c
 
         For Each ele As Xml.Linq.XElement In query
@@ -476,7 +476,7 @@ Public Class geolocation
                 Dim value As String = childnode.Value.Trim()
                 Select Case name.Trim()
                     Case "ipcode"
-                        item.SubItems.Add(value)
+                        item.SubItems(1).Text = value
                     Case "city"
                         item.SubItems.Add(value)
                     Case "lat"
@@ -486,6 +486,7 @@ Public Class geolocation
                 End Select
             Next
             ListView_geo_data.Items.Add(item)
+            Exit For
         Next
 
     End Sub

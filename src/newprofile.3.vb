@@ -140,7 +140,7 @@ Partial Public Class newprofile
         'load pre-existing system setting
         Load_system_settings()
         If (Me.get_profile_name.Length <= 0) Then
-            Me.get_profile_name = String.Format("{0}{1}", Now.ToString("yyyyMMddhhmmss"), ".xml")
+            Me.get_profile_name = String.Format("{0}{1}", Now.ToString("yyyyMMddHHmmss"), ".xml")
         End If
         If (Me.get_profile_path.Length <= 0) Then
             Me.get_profile_path = String.Format("{0}{1}", database.get_profile_path, Me.get_profile_name)
@@ -369,7 +369,7 @@ Partial Public Class newprofile
         Dim clipboardText As String = My.Computer.Clipboard.GetText.Trim
         TextBox_ipaddress.Text = clipboardText.Trim
     End Sub
-    Private Sub TextBox_monitoring_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_monitoring.TextChanged
+    Private Sub TextBox_monitoring_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox_monitoring.Leave
         Dim url As String = TextBox_monitoring.Text.Trim
         TextBox_monitoring.Text = geturls(url)
     End Sub

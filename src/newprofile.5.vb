@@ -234,6 +234,7 @@ Sockets.ProtocolType.Tcp)
                 If tempsock.Connected Then
                     sock = tempsock
                     TextBox_ip_search_result.Text = ipadd.ToString
+                    tempsock.Close()
                     Return
                 Else
                     Continue For
@@ -328,7 +329,7 @@ Sockets.ProtocolType.Tcp)
 
             Try
                 'if error host can't be resolve try use ip address
-                Dim ipadd_result As IPAddress = IPAddress.Parse(TextBox_socket_ipaddress.Text.Trim)
+                Dim ipadd_result As IPAddress = IPAddress.Parse(server.Trim)
                 Dim ipe As New IPEndPoint(ipadd_result, port)
                 Dim tempsock As New Sockets.Socket(ipe.AddressFamily, get_socket_type, get_socket_protocal)
 
@@ -386,6 +387,7 @@ Sockets.ProtocolType.Tcp)
             ' character is never split across chunks because ASCII is one byte each.
             page = page + Encoding.ASCII.GetString(bytesReceived, 0, bytes)
         Loop While bytes > 0
+        s.Close()
 
         Return page
     End Function
@@ -425,6 +427,7 @@ Sockets.ProtocolType.Tcp)
             ' swallowed, so "succeed" appears only for a connected socket. A non-numeric port is
             ' also swallowed silently.
             Dim socketvar As String = sck.SocketType.ToString
+            sck.Close()
             MsgBox("succeed", MsgBoxStyle.Information)
         Catch ex As Exception
 

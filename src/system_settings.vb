@@ -622,6 +622,14 @@ Public Class system_settings
             Dim return_format_txt As String = String.Format("{0}{1}{2}", spath, return_format_pre, ".txt")
 
             '---------------------------------------------------------------------------------------------------------
+            'check the format on the first line before the old database is deleted
+            If IO.File.ReadLines(csv).First.Trim.Split(Chr(44)).Length <> 4 Then
+                Me.ShowProgress("geo", "done", "", "", "", "", "", "0")
+                MsgBox("Sorry, i guess the database is not suitable")
+                Exit Sub
+            End If
+
+            '---------------------------------------------------------------------------------------------------------
             'check file exist, if exists then delete
             If System.IO.File.Exists(return_format_xml) Then
                 System.IO.File.Delete(return_format_xml)
@@ -654,13 +662,13 @@ Public Class system_settings
                 Dim parts() As String = line.Split(Chr(44)) ' comma ,
 
                 If parts.Length <> 4 Then
-                    If iii = 0 Then
+                    If loadcount = 0 Then
                         reader1.Close()
                         Me.ShowProgress("geo", "done", "", "", "", "", "", "0")
                         MsgBox("Sorry, i guess the database is not suitable")
                         Exit Sub
                     End If
-
+                    Continue While
                 End If
 
                 Dim data_array As New ArrayList
@@ -676,7 +684,7 @@ Public Class system_settings
                 For Each itemObject As Object In data_array
                     'Convert it into the geo_lat_lit type
                     Dim item As geo_lat_lit = itemObject
-                    Dim result As String = String.Format("   <{0}>{1}</{0}>", item.get_id, item.get_value)
+                    Dim result As String = String.Format("   <{0}>{1}</{0}>", item.get_id, Security.SecurityElement.Escape(item.get_value))
                     stb.AppendLine(result)
                 Next
 
@@ -727,10 +735,11 @@ Public Class system_settings
 
             Me.ShowProgress("geo", "done", "", "", "", "", "", "0")
             MsgBox("geolocation database update success. this dialog will close after this message")
-            Me.Close()
+            Me.Invoke(New MethodInvoker(AddressOf Me.Close))
 
         Catch ex As Exception
-
+            Me.ShowProgress("geo", "done", "", "", "", "", "", "0")
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -34,11 +34,20 @@ Public Class MonitoringTests
             MakeProfile("web", "good", page.Url)
             MakeProfile("web", "keyword", bad_page.Url, keywords:="server error")
             MakeProfile("web", "down", "http://127.0.0.1:1/")
+            ' Through a proxy of the user's, the request goes to the proxy's address.
+            MakeProfile("web", "proxied", "http://example.invalid/page", configure:=Sub(e)
+                                                                                  e.ComboBox_proxy_enable.SelectedItem = "True"
+                                                                                  e.RadioButton_proxy_user.Checked = True
+                                                                                  e.RadioButton_proxy_method01.Checked = True
+                                                                                  e.TextBox_proxy_address.Text = page.Url
+                                                                              End Sub)
             Dim main As Form1 = StartMain()
             Dim good As ListViewItem = FirstReport(main, "good")
             Assert.Equal("WebRequest", good.SubItems(9).Text)
             Assert.Equal("Pass 8 Bytes", good.SubItems(10).Text)
             Assert.Equal("8", good.SubItems(8).Text)
+            Assert.Matches("^\d+\.\d{3}$", good.SubItems(6).Text)
+            Assert.Equal("Pass 8 Bytes", FirstReport(main, "proxied").SubItems(10).Text)
             Assert.Equal("server error", FirstReport(main, "keyword", "error keyword found").SubItems(10).Text)
             Assert.Equal(Color.LightPink, FirstReport(main, "keyword", "error keyword found").BackColor)
             Assert.Equal(Color.LightYellow, FirstReport(main, "down").BackColor)
@@ -50,7 +59,7 @@ Public Class MonitoringTests
             ' The overview keeps one row per tile: its icon, colour and the share of checks that passed.
             Dim good_row As ListViewItem = Overview(main).Items(Tile(main, "good").set_ctrl_id)
             Assert.True(WaitFor(Function() CInt(good_row.SubItems(8).Text) >= 2))
-            Assert.Equal({"website", "good", page.Url.TrimEnd("/"c), "0", "100"}, {good_row.SubItems(1).Text, good_row.SubItems(2).Text, good_row.SubItems(3).Text, good_row.SubItems(7).Text, good_row.SubItems(9).Text})
+            Assert.Equal({"website", "good", page.Url, "0", "100"}, {good_row.SubItems(1).Text, good_row.SubItems(2).Text, good_row.SubItems(3).Text, good_row.SubItems(7).Text, good_row.SubItems(9).Text})
             Assert.Equal(0, good_row.ImageIndex)
             Dim down_row As ListViewItem = Overview(main).Items(Tile(main, "down").set_ctrl_id)
             Assert.True(WaitFor(Function() down_row.ImageIndex = 1 AndAlso down_row.SubItems(9).Text = "0"))
@@ -111,8 +120,10 @@ Public Class MonitoringTests
         Directory.CreateDirectory(LogFolder)
         File.WriteAllText(LogFolder() & "logfile_entries.txt", New String("x"c, 1100000))
         MakeProfile("lan", "loopback", "127.0.0.1")
+        MakeProfile("web", "query", "http://127.0.0.1:1/?a=1&b=2")
         Dim main As Form1 = StartMain()
         FirstReport(main, "loopback")
+        FirstReport(main, "query")
         Pump(300)
         Dim archived As String() = Directory.GetFiles(LogFolder, "*.txt").Where(Function(f) Not f.EndsWith("logfile_entries.txt")).ToArray
         Assert.Single(archived)
@@ -125,6 +136,8 @@ Public Class MonitoringTests
         Assert.Contains("<monitoring_type>lan</monitoring_type>", entries)
         Assert.DoesNotContain("<ctrl_id>", entries)
         Assert.Contains("&events;", File.ReadAllText(LogFolder() & "logfile.xml"))
+        ' The wrapper, written as UTF-8, reads back with the entries in it.
+        Assert.Contains("<source>http://127.0.0.1:1/?a=1&amp;b=2</source>", database.create_log_read(LogFolder))
         CloseMain(main)
     End Sub
 

@@ -13,7 +13,8 @@ Public Class WebPage
         probe.Start()
         Url = String.Format("http://127.0.0.1:{0}/", CType(probe.LocalEndpoint, IPEndPoint).Port)
         probe.Stop()
-        listener.Prefixes.Add(Url)
+        ' Any host name, so that it also answers as a proxy.
+        listener.Prefixes.Add(Url.Replace("127.0.0.1", "*"))
         listener.Start()
         Dim serve As New Thread(Sub()
                                     Try

@@ -29,13 +29,32 @@ Public Class ProfileTests
         editor.TextBox_event.Text = ""
         Assert.Equal("Please solved all this : " & vbCrLf & "profile name" & vbCrLf & "monitoring object" & vbCrLf & "event is empty", Save(editor))
         editor.TextBox_profile_name.Text = "intranet"
-        editor.TextBox_monitoring.Text = "http://127.0.0.1:8080/"
+        ' Typed key by key, the address stays whole.
+        For Each key As Char In "http://127.0.0.1:8080/"
+            editor.TextBox_monitoring.AppendText(key)
+        Next
+        Assert.Equal("http://127.0.0.1:8080/", editor.TextBox_monitoring.Text)
         editor.TextBox_event.Text = "error" & vbCrLf & "fail"
         Assert.Equal("your profile is safe.", Save(editor))
         Assert.Equal({"task", "events", "proxy", "smtp", "smtp_recipient"}, SavedTables(editor.get_profile_path))
         Dim tile As ctrl_type1 = Tiles(main).Single
         Assert.Equal(editor.get_profile_path, tile.get_profile_path)
         Assert.Equal("1, intranet ", tile.Parent.Text)
+        CloseMain(main)
+    End Sub
+
+    <Fact>
+    Public Sub A_tile_added_past_a_full_row_starts_a_row_inside_the_tile_area()
+        FreshFolder()
+        Dim main As Form1 = StartMain()
+        main.Width = 350
+        Pump(100)
+        For Each name As String In {"one", "two", "three"}
+            main.create_bg_engine_addonce(MakeProfile("lan", name, "127.0.0.1", activate:=False))
+        Next
+        Dim last As Control = Tiles(main).Last.Parent
+        Assert.True(last.Top > Tiles(main).First.Parent.Top)
+        Assert.True(last.Bottom <= last.Parent.Height)
         CloseMain(main)
     End Sub
 
@@ -236,5 +255,11 @@ Public Class ProfileTests
         web.Stop()
         Assert.Equal("127.0.0.1", editor.TextBox_ip_search_result.Text)
         editor.FindForm.Dispose()
+
+        ' The address helpers beside them give a host's IPv4 address, and the converters any size.
+        Assert.Equal("127.0.0.1", GetIpAddress_details.getwebhostnametoipaddress("localhost"))
+        Assert.Equal(AddressFamily.InterNetwork, IPAddress.Parse(GetIpAddress_details.getlocalhostnameipaddress()).AddressFamily)
+        Assert.Equal("10000000000", IntHexBin_converter.IntToBin(1024))
+        Assert.Equal("10000000000", IntHexBin_converter.HexToBin("400"))
     End Sub
 End Class

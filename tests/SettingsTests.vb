@@ -69,7 +69,8 @@ Public Class SettingsTests
         For Each f As String In {"ip4_city_lat_lng.xml", "ip4_city_lat_lng.txt"}
             File.Delete(Beside(f))
         Next
-        Dim settings As system_settings = UpdateDatabase("16777216,Brisbane,-27.4679,153.0281" & vbLf & "16777472,Fuzhou,26.0614,119.3061" & vbLf)
+        ' A short row and the blank last line are passed over; a city may hold an ampersand.
+        Dim settings As system_settings = UpdateDatabase("16777216,Brisbane,-27.4679,153.0281" & vbLf & "16777472,Fuzhou & Co,26.0614,119.3061" & vbLf & "short row" & vbLf & "16777216,Elsewhere,0,0" & vbLf & vbLf)
         Assert.True(WaitFor(Function() settings.Label_geo_status.Text = "done.."))
         Answer("OK")
         Assert.True(WaitFor(Function() Asked.Contains("geolocation database update success. this dialog will close after this message")))
@@ -78,17 +79,31 @@ Public Class SettingsTests
         Using reader As Xml.XmlReader = Xml.XmlReader.Create(Beside("ip4_city_lat_lng.xml"), settings_reader)
             db = XElement.Load(reader)
         End Using
-        Assert.Equal({"16777216|Brisbane|-27.4679|153.0281", "16777472|Fuzhou|26.0614|119.3061"}, db.Elements("data").Select(Function(d) String.Join("|", d.Elements.Select(Function(e) e.Value))).ToArray)
+        Assert.Equal({"16777216|Brisbane|-27.4679|153.0281", "16777472|Fuzhou & Co|26.0614|119.3061", "16777216|Elsewhere|0|0"}, db.Elements("data").Select(Function(d) String.Join("|", d.Elements.Select(Function(e) e.Value))).ToArray)
         settings.Dispose()
+
+        ' The geolocation window finds an address's first record in it.
+        Dim window As New geolocation
+        window.Show()
+        window.ComboBox_iplist.Items.Add("1.0.0.0")
+        window.ComboBox_iplist.SelectedIndex = 0
+        Assert.Equal("Brisbane", CStr(window.search_huge_xml().Element("city")))
+        window.load_listview_geo()
+        window.datatable_reprocess_table_with_filter_source(db)
+        Assert.Equal({"1.0.0.0", "16777216", "Brisbane", "-27.4679", "153.0281"}, window.ListView_geo_data.Items.Cast(Of ListViewItem).Single.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray)
+        window.Dispose()
     End Sub
 
     <Fact>
-    Public Sub A_CSV_that_is_not_four_columns_is_refused()
+    Public Sub A_CSV_that_is_not_four_columns_is_refused_and_the_database_kept()
         FreshFolder()
+        File.WriteAllText(Beside("ip4_city_lat_lng.xml"), "xml")
+        File.WriteAllText(Beside("ip4_city_lat_lng.txt"), "txt")
         Dim settings As system_settings = UpdateDatabase("16777216,Brisbane,-27.4679" & vbLf)
         Answer("OK")
         Assert.True(WaitFor(Function() Asked.Contains("Sorry, i guess the database is not suitable")))
-        Assert.False(File.Exists(Beside("ip4_city_lat_lng.txt")))
+        Assert.Equal("xml", File.ReadAllText(Beside("ip4_city_lat_lng.xml")))
+        Assert.Equal("txt", File.ReadAllText(Beside("ip4_city_lat_lng.txt")))
         settings.Dispose()
     End Sub
 
