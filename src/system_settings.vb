@@ -661,13 +661,8 @@ Public Class system_settings
 
                 Dim parts() As String = line.Split(Chr(44)) ' comma ,
 
+                ' The first line was checked above; a short or blank row later on is passed over.
                 If parts.Length <> 4 Then
-                    If loadcount = 0 Then
-                        reader1.Close()
-                        Me.ShowProgress("geo", "done", "", "", "", "", "", "0")
-                        MsgBox("Sorry, i guess the database is not suitable")
-                        Exit Sub
-                    End If
                     Continue While
                 End If
 
