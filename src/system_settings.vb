@@ -733,8 +733,11 @@ Public Class system_settings
             Me.Invoke(New MethodInvoker(AddressOf Me.Close))
 
         Catch ex As Exception
-            Me.ShowProgress("geo", "done", "", "", "", "", "", "0")
-            MsgBox(ex.Message)
+            'a dialog closed during the update has no window left to report to
+            If Me.IsHandleCreated Then
+                Me.ShowProgress("geo", "done", "", "", "", "", "", "0")
+                MsgBox(ex.Message)
+            End If
         End Try
 
     End Sub

@@ -80,7 +80,7 @@ Public Class SettingsTests
             db = XElement.Load(reader)
         End Using
         Assert.Equal({"16777216|Brisbane|-27.4679|153.0281", "16777472|Fuzhou & Co|26.0614|119.3061", "16777216|Elsewhere|0|0"}, db.Elements("data").Select(Function(d) String.Join("|", d.Elements.Select(Function(e) e.Value))).ToArray)
-        settings.Dispose()
+        Assert.True(WaitFor(Function() settings.IsDisposed))
 
         ' The geolocation window finds an address's first record in it.
         Dim window As New geolocation
