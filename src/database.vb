@@ -25,25 +25,25 @@ Public Class database
     End Sub
 
     Public Shared Function CultureInfo_get_name() As String
-        Dim cutuename As String = "en_US"
+        Dim culture_name As String = "en_US"
         Try
             ' "en_US" is returned only if reading the culture throws.
-            cutuename = CultureInfo.CurrentCulture.Name
+            culture_name = CultureInfo.CurrentCulture.Name
         Catch ex As Exception
 
         End Try
-        Return cutuename
+        Return culture_name
     End Function
 
     Public Shared Function get_configuration_value(ByVal key As String) As String
-        Dim k1 As String = ""
+        Dim value As String = ""
         Try
             ' A missing key yields Nothing, html_decode then throws, and "" is returned.
-            k1 = html_decode(System.Configuration.ConfigurationManager.AppSettings(key))
+            value = html_decode(System.Configuration.ConfigurationManager.AppSettings(key))
         Catch ex As Exception
 
         End Try
-        Return k1
+        Return value
     End Function
 
 
@@ -61,11 +61,11 @@ Public Class database
                 .FileName = "pdftotext.exe"
                 .Arguments = """" & pdf_file & """" & " " & """" & _str_text & """"
             End With
-            Dim pR As Process
-            pR = Process.Start(psi)
-            pR.WaitForExit()
-            pR.Close()
-            pR.Dispose()
+            Dim proc As Process
+            proc = Process.Start(psi)
+            proc.WaitForExit()
+            proc.Close()
+            proc.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "convert pdf document to text document")
         End Try
@@ -98,11 +98,11 @@ Public Class database
                 ' blocks until the installer exits.
                 .Arguments = String.Format(" {0} ""{1}""", "/i", msi_absolute_path.Replace("""", ""))
             End With
-            Dim pR As Process
-            pR = Process.Start(psi)
-            pR.WaitForExit()
-            pR.Close()
-            pR.Dispose()
+            Dim proc As Process
+            proc = Process.Start(psi)
+            proc.WaitForExit()
+            proc.Close()
+            proc.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, "msiexe.exe")
@@ -114,27 +114,27 @@ Public Class database
     End Function
 
     Public Shared Function get_profile_path() As String
-        Dim k1 As String = String.Format("{0}\{1}\", Application.StartupPath, "profiles")
+        Dim base_path As String = String.Format("{0}\{1}\", Application.StartupPath, "profiles")
         ' Tried in order: the startup folder, roaming AppData, then local AppData. The last one is
         ' used unchecked. The major.minor version is appended, e.g. "C:\App\profiles\2.1\".
-        If Not IsFileAccessPermissionGranted(Security.Permissions.FileIOPermissionAccess.AllAccess, k1) Then
-            k1 = String.Format("{0}{1}\", get_appdata_path(Environment.SpecialFolder.ApplicationData), "profiles")
-            If Not IsFileAccessPermissionGranted(Security.Permissions.FileIOPermissionAccess.AllAccess, k1) Then
-                k1 = String.Format("{0}{1}\", get_appdata_path(Environment.SpecialFolder.LocalApplicationData), "profiles")
+        If Not IsFileAccessPermissionGranted(Security.Permissions.FileIOPermissionAccess.AllAccess, base_path) Then
+            base_path = String.Format("{0}{1}\", get_appdata_path(Environment.SpecialFolder.ApplicationData), "profiles")
+            If Not IsFileAccessPermissionGranted(Security.Permissions.FileIOPermissionAccess.AllAccess, base_path) Then
+                base_path = String.Format("{0}{1}\", get_appdata_path(Environment.SpecialFolder.LocalApplicationData), "profiles")
             End If
         End If
-        Return String.Format("{0}{1}\", k1, get_application_version())
+        Return String.Format("{0}{1}\", base_path, get_application_version())
     End Function
     Public Shared Function get_data_path() As String
-        Dim k1 As String = String.Format("{0}\{1}\", Application.StartupPath, "data")
+        Dim base_path As String = String.Format("{0}\{1}\", Application.StartupPath, "data")
         ' Same fallback order as get_profile_path; the result always ends in a backslash.
-        If Not IsFileAccessPermissionGranted(Security.Permissions.FileIOPermissionAccess.AllAccess, k1) Then
-            k1 = String.Format("{0}{1}\", get_appdata_path(Environment.SpecialFolder.ApplicationData), "data")
-            If Not IsFileAccessPermissionGranted(Security.Permissions.FileIOPermissionAccess.AllAccess, k1) Then
-                k1 = String.Format("{0}{1}\", get_appdata_path(Environment.SpecialFolder.LocalApplicationData), "data")
+        If Not IsFileAccessPermissionGranted(Security.Permissions.FileIOPermissionAccess.AllAccess, base_path) Then
+            base_path = String.Format("{0}{1}\", get_appdata_path(Environment.SpecialFolder.ApplicationData), "data")
+            If Not IsFileAccessPermissionGranted(Security.Permissions.FileIOPermissionAccess.AllAccess, base_path) Then
+                base_path = String.Format("{0}{1}\", get_appdata_path(Environment.SpecialFolder.LocalApplicationData), "data")
             End If
         End If
-        Return String.Format("{0}{1}\", k1, get_application_version())
+        Return String.Format("{0}{1}\", base_path, get_application_version())
     End Function
     Public Shared Function get_app_startup_path(ByVal filename As String) As String
         Return String.Format("{0}\{1}", Application.StartupPath, filename.Trim)
@@ -156,14 +156,14 @@ Public Class database
         Return False
     End Function
     Public Shared Function isDebugMode() As Boolean
-        Dim d1 As String = String.Format("{0}\{1}{2}", Application.StartupPath, My.Application.Info.Title, ".vshost.exe")
-        Dim flag As Boolean = False
+        Dim vshost_path As String = String.Format("{0}\{1}{2}", Application.StartupPath, My.Application.Info.Title, ".vshost.exe")
+        Dim is_debug As Boolean = False
         ' The .vshost.exe file exists only when the application is run under the Visual Studio
         ' hosting process.
-        If IO.File.Exists(d1) Then
-            flag = True
+        If IO.File.Exists(vshost_path) Then
+            is_debug = True
         End If
-        Return flag
+        Return is_debug
     End Function
 
     Public Shared Function get_datatable_value(ByVal dt As DataTable, ByVal key As String) As String
@@ -191,19 +191,19 @@ Public Class database
     End Function
 
     Public Shared Function get_url_domain(ByVal url_source As String) As String
-        Dim res_ As String = url_source
+        Dim domain As String = url_source
         Try
             Dim uri As New Uri(url_source.Trim)
             Dim uri_DnsSafeHost As String = uri.GetLeftPart(UriPartial.Authority)
             Dim uri_scheme As String = uri.GetLeftPart(UriPartial.Scheme)
-            res_ = uri_DnsSafeHost.Replace(uri_scheme, "")
+            domain = uri_DnsSafeHost.Replace(uri_scheme, "")
         Catch ex As Exception
 
         End Try
-        If res_.Length <= 0 Then
-            res_ = url_source
+        If domain.Length <= 0 Then
+            domain = url_source
         End If
-        Return res_
+        Return domain
     End Function
 
     Public Shared Function digit_style(ByVal input As Long) As String
@@ -239,23 +239,23 @@ Public Class database
     End Function
 
 #Region "PERCENTAGES"
-    Public Shared Function get_percentage(ByVal a1 As Integer, ByVal b2 As Integer) As String
+    Public Shared Function get_percentage(ByVal part As Integer, ByVal whole As Integer) As String
         Dim ret As Integer = 100
         Try
-            ' "/" gives a Double. If b2 is 0 the result is Infinity or NaN, the conversion to
+            ' "/" gives a Double. If whole is 0 the result is Infinity or NaN, the conversion to
             ' Integer throws, and 100 is kept. Example: 25 and 200 give 87.5, which rounds to 88.
-            ret = 100 - ((a1 / b2) * 100)
+            ret = 100 - ((part / whole) * 100)
         Catch ex As Exception
 
         End Try
         Return ret
     End Function
 
-    Public Shared Function get_percentage_speakstatus(ByVal a1 As Long, ByVal b2 As Long) As Long
+    Public Shared Function get_percentage_speakstatus(ByVal part As Long, ByVal whole As Long) As Long
         Dim ret As Integer = 100
         Try
-            ' Example: 3 and 4 give 75. If b2 is 0 the conversion throws and 100 is returned.
-            ret = (a1 / b2) * 100
+            ' Example: 3 and 4 give 75. If whole is 0 the conversion throws and 100 is returned.
+            ret = (part / whole) * 100
         Catch ex As Exception
 
         End Try
@@ -291,43 +291,37 @@ Public Class database
     End Function
 
     Public Shared Function string_tobytes_size(ByVal texts As String) As String
-        Dim l1 As Integer = 0
         ' ASCII maps each non-ASCII character to one byte, so this counts characters.
-        Dim jSonBytess As Byte() = Encoding.ASCII.GetBytes(texts)
-        l1 = jSonBytess.Length
-        Return l1
+        Return Encoding.ASCII.GetBytes(texts).Length
     End Function
     Public Shared Function string_tobytes_lenght(ByVal texts As String) As String
-        Dim res33 As String = ""
-        Dim l1 As Integer = 0
-        Dim jSonBytess As Byte() = Encoding.ASCII.GetBytes(texts)
-        l1 = jSonBytess.Length
+        Dim size_text As String = ""
+        Dim byte_count As Integer = Encoding.ASCII.GetBytes(texts).Length
         ' Example: 1536 bytes give "1.50 KB". The decimal separator follows the current culture.
-        If l1 >= 1073741824 Then
-            res33 = Format((l1 / 1024 / 1024 / 1024), "#0.00") + " GB"
-        ElseIf l1 >= 1048576 Then
-            res33 = Format((l1 / 1024 / 1024), "#0.00") + " MB"
-        ElseIf l1 >= 1024 Then
-            res33 = Format((l1 / 1024), "#0.00") + " KB"
-        ElseIf l1 < 1024 Then
-            res33 = Fix(l1) & " Bytes"
+        If byte_count >= 1073741824 Then
+            size_text = Format((byte_count / 1024 / 1024 / 1024), "#0.00") + " GB"
+        ElseIf byte_count >= 1048576 Then
+            size_text = Format((byte_count / 1024 / 1024), "#0.00") + " MB"
+        ElseIf byte_count >= 1024 Then
+            size_text = Format((byte_count / 1024), "#0.00") + " KB"
+        ElseIf byte_count < 1024 Then
+            size_text = Fix(byte_count) & " Bytes"
         End If
-        Return res33
+        Return size_text
     End Function
     Public Shared Function string_bytes_to_filesize(ByVal size As Long) As String
-        Dim res33 As String = ""
-        Dim l1 As Long = size
+        Dim size_text As String = ""
         ' Thresholds are powers of 1024; values under 1024 are shown as whole bytes.
-        If l1 >= 1073741824 Then
-            res33 = Format((l1 / 1024 / 1024 / 1024), "#0.00") + " GB"
-        ElseIf l1 >= 1048576 Then
-            res33 = Format((l1 / 1024 / 1024), "#0.00") + " MB"
-        ElseIf l1 >= 1024 Then
-            res33 = Format((l1 / 1024), "#0.00") + " KB"
-        ElseIf l1 < 1024 Then
-            res33 = Fix(l1) & " Bytes"
+        If size >= 1073741824 Then
+            size_text = Format((size / 1024 / 1024 / 1024), "#0.00") + " GB"
+        ElseIf size >= 1048576 Then
+            size_text = Format((size / 1024 / 1024), "#0.00") + " MB"
+        ElseIf size >= 1024 Then
+            size_text = Format((size / 1024), "#0.00") + " KB"
+        ElseIf size < 1024 Then
+            size_text = Fix(size) & " Bytes"
         End If
-        Return res33
+        Return size_text
     End Function
 
     Sub New()
@@ -403,16 +397,15 @@ Public Class database
                     ' Colons are not allowed in Windows file names. The name has one-second
                     ' resolution, so a second rotation in the same second makes File.Copy throw,
                     ' the catch swallows it and the entry goes to the unrotated file.
-                    Dim n1 As String = String.Format("{0}", Now.ToString("ddd, MMMM dd, yyyy, hh:mm:ss tt"))
-                    n1 = n1.Replace(":", "-")
-                    Dim n3 As String = String.Format("{0}{1}", n1, ".txt")
-                    Dim c3 As String = String.Format("{0}{1}", n1, ".xml")
-                    Dim n2 As String = String.Format("{0}{1}{2}", spath, n1, ".xml")
-                    Dim n4 As String = String.Format("{0}{1}{2}", spath, n1, ".txt")
+                    Dim archive_name As String = String.Format("{0}", Now.ToString("ddd, MMMM dd, yyyy, hh:mm:ss tt"))
+                    archive_name = archive_name.Replace(":", "-")
+                    Dim archive_txt As String = String.Format("{0}{1}", archive_name, ".txt")
+                    Dim archive_xml As String = String.Format("{0}{1}", archive_name, ".xml")
+                    Dim archive_txt_path As String = String.Format("{0}{1}{2}", spath, archive_name, ".txt")
                     ' The archived wrapper points at the archived entries file. After the delete,
                     ' the next FileMode.Append starts a new, empty entries file.
-                    create_log_default_file(spath, c3, n3, True)
-                    IO.File.Copy(_str_path, n4)
+                    create_log_default_file(spath, archive_xml, archive_txt, True)
+                    IO.File.Copy(_str_path, archive_txt_path)
                     IO.File.Delete(_str_path)
 
                 End If
@@ -460,7 +453,7 @@ Public Class database
     End Sub
     Shared Function create_log_read_to_dataset(ByVal spath As String, Optional ByVal file_name As String = "logfile.xml") As DataSet
         Dim ds As New DataSet
-        Dim _x1xml As String = ""
+        Dim log_xml As String = ""
         Dim settings = New XmlReaderSettings()
         settings.ValidationType = ValidationType.None
         ' The log XML holds only a DTD whose external entity pulls in the entries text file, so
@@ -469,17 +462,17 @@ Public Class database
         settings.CloseInput = True
         settings.XmlResolver = New XmlUrlResolver()
         ' FileShare.ReadWrite lets the log be read while the entries file is being appended.
-        Dim reader3 = New StreamReader(New FileStream(String.Format("{0}\{1}", spath, file_name),
+        Dim file_reader = New StreamReader(New FileStream(String.Format("{0}\{1}", spath, file_name),
                                                      FileMode.Open, FileAccess.Read, FileShare.ReadWrite), System.Text.Encoding.UTF8)
 
-        Using reader = XmlReader.Create(reader3, settings)
-            Dim xmlDocument__ As XDocument = XDocument.Load(reader)
-            _x1xml = xmlDocument__.ToString
+        Using reader = XmlReader.Create(file_reader, settings)
+            Dim log_document As XDocument = XDocument.Load(reader)
+            log_xml = log_document.ToString
         End Using
-        reader3.Close()
+        file_reader.Close()
         ' The XDocument round trip gives plain XML with the entity already expanded, which
         ' DataSet.ReadXml can read.
-        ds.ReadXml(New StringReader(_x1xml))
+        ds.ReadXml(New StringReader(log_xml))
 
 
         Return ds
@@ -499,22 +492,22 @@ Public Class database
 
     End Sub
     Shared Function create_log_read(ByVal spath As String, Optional ByVal file_name As String = "logfile.xml") As String
-        Dim _x1xml As String = ""
+        Dim log_xml As String = ""
         Dim settings = New XmlReaderSettings()
         settings.ValidationType = ValidationType.None
         settings.DtdProcessing = DtdProcessing.Parse '<-- very important
         settings.CloseInput = True
         settings.XmlResolver = New XmlUrlResolver()
-        Dim reader3 = New StreamReader(New FileStream(String.Format("{0}\{1}", spath, file_name),
+        Dim file_reader = New StreamReader(New FileStream(String.Format("{0}\{1}", spath, file_name),
                                                      FileMode.Open, FileAccess.Read, FileShare.ReadWrite), System.Text.Encoding.UTF8)
 
-        Using reader = XmlReader.Create(reader3, settings)
-            Dim xmlDocument__ As XDocument = XDocument.Load(reader)
-            _x1xml = xmlDocument__.ToString
+        Using reader = XmlReader.Create(file_reader, settings)
+            Dim log_document As XDocument = XDocument.Load(reader)
+            log_xml = log_document.ToString
         End Using
-        reader3.Close()
+        file_reader.Close()
 
-        Return _x1xml
+        Return log_xml
     End Function
 
 
@@ -541,9 +534,9 @@ Public Class database
         For Each s In FileNames
             ' Only an exact name match is loaded; otherwise an empty DataSet is returned.
             If s = filename Then
-                Dim inR__ As New IO.StreamReader(New IsolatedStorage.IsolatedStorageFileStream(filename, FileMode.Open, isoStore))
-                ds.ReadXml(inR__)
-                inR__.Close()
+                Dim file_reader As New IO.StreamReader(New IsolatedStorage.IsolatedStorageFileStream(filename, FileMode.Open, isoStore))
+                ds.ReadXml(file_reader)
+                file_reader.Close()
             End If
         Next s
 
@@ -563,8 +556,7 @@ Public Class database
     Shared Sub IsolatedStorageFile_delete(ByVal filename As String)
 
         Dim isoStore As IsolatedStorage.IsolatedStorageFile = IsolatedStorage.IsolatedStorageFile.GetUserStoreForDomain()
-        Dim isoFile As String = filename
-        isoStore.DeleteFile(isoFile)
+        isoStore.DeleteFile(filename)
         isoStore.Close()
 
     End Sub
