@@ -425,7 +425,7 @@ Partial Public Class newprofile
         Return String.Format("{0}{1}{2}", source, vbNewLine, add)
     End Function
     Public Function validation_before_save_profile() As Boolean
-        Dim isreserror As Boolean = False
+        Dim is_valid As Boolean = False
         Dim errmsg As String = ""
         Select Case profile_type
             Case "web"
@@ -509,9 +509,9 @@ Partial Public Class newprofile
         If (errmsg.Trim.Length > 0) Then
             MsgBox(String.Format("Please solved all this : {0}{1}", "", errmsg.ToString), MsgBoxStyle.Information, "Validation")
         Else
-            isreserror = True
+            is_valid = True
         End If
-        Return isreserror
+        Return is_valid
     End Function
     Public Function datatable_smtp() As DataTable
         Dim table As New DataTable("smtp")

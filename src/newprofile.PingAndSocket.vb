@@ -11,16 +11,16 @@ Partial Public Class newprofile
     ''' </summary>
     Public Structure listbutton
         Private id As String
-        Private value1 As Integer
+        Private value As Integer
 
         Public Sub New(ByVal name As String, ByVal tab_value As Integer)
             id = name
-            value1 = tab_value
+            value = tab_value
         End Sub
 
         Friend ReadOnly Property get_value As Integer
             Get
-                Return value1
+                Return value
             End Get
         End Property
         Friend ReadOnly Property get_id As String
@@ -30,7 +30,7 @@ Partial Public Class newprofile
         End Property
     End Structure
     Public Function load_profile() As Boolean
-        Dim _togglestateloaded As Boolean = False
+        Dim val_load As Boolean = False
 
         Dim profile As New DataSet()
         profile.ReadXml(get_profile_path)
@@ -66,7 +66,7 @@ Partial Public Class newprofile
         datatable_proxy_load(profile.Tables("proxy"))
         datatable_smtp_load(profile.Tables("smtp"))
         datatable_smtp_recipient_load(profile.Tables("smtp_recipient"))
-        Return _togglestateloaded
+        Return val_load
     End Function
 
     ''' <summary>
@@ -74,7 +74,7 @@ Partial Public Class newprofile
     ''' tables, to the profile file. It returns False on every path that completes.
     ''' </summary>
     Public Function create_profile_lan() As Boolean
-        Dim _togglestateloaded As Boolean = False
+        Dim val_insert As Boolean = False
 
 
         Dim profile As New DataSet("profile")
@@ -150,11 +150,11 @@ Partial Public Class newprofile
         ' get_profile_path is overwritten.
         profile.WriteXml(get_profile_path)
         MsgBox("your profile is safe.", MsgBoxStyle.Information)
-        Return _togglestateloaded
+        Return val_insert
     End Function
 
     Public Function load_profile_lan() As Boolean
-        Dim _togglestateloaded As Boolean = False
+        Dim val_load As Boolean = False
 
         Dim profile As New DataSet()
         profile.ReadXml(get_profile_path)
@@ -194,7 +194,7 @@ Partial Public Class newprofile
         datatable_smtp_recipient_load(profile.Tables("smtp_recipient"))
 
 
-        Return _togglestateloaded
+        Return val_load
     End Function
 
     Private Sub LinkLabel_getthispcip_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_getthispcip.LinkClicked
@@ -216,7 +216,6 @@ Partial Public Class newprofile
     Private Sub LinkLabel_socket_ip_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_socket_ip.LinkClicked
         TextBox_ip_search_result.Text = ""
         Try
-            Dim sock As Sockets.Socket = Nothing
             Dim ipadd As IPAddress = Nothing
 
 
@@ -232,7 +231,6 @@ Sockets.ProtocolType.Tcp)
                 tempsock.Connect(ipe)
 
                 If tempsock.Connected Then
-                    sock = tempsock
                     TextBox_ip_search_result.Text = ipadd.ToString
                     tempsock.Close()
                     Return
@@ -393,8 +391,7 @@ Sockets.ProtocolType.Tcp)
     End Function
 
     Public Function get_ip_to_ipaddress(ByVal ipstring As String) As IPAddress
-        Dim ipadd_result As IPAddress = IPAddress.Parse(ipstring.Trim())
-        Return ipadd_result
+        Return IPAddress.Parse(ipstring.Trim())
     End Function
 
     Public Function get_socket_type() As Sockets.SocketType
@@ -441,7 +438,7 @@ Sockets.ProtocolType.Tcp)
             ' the same order.
             Dim _listitem As New ListViewItem(get_socket_type.ToString)
             _listitem.SubItems.Add(get_socket_protocal.ToString)
-            _listitem.SubItems.Add(TextBox_socket_port.Text.ToString)
+            _listitem.SubItems.Add(TextBox_socket_port.Text)
             _listitem.SubItems.Add(ComboBox_socket_timeout.SelectedItem.ToString)
             _listitem.SubItems.Add(ComboBox_socket_ttl.SelectedItem.ToString)
             _listitem.SubItems.Add(ComboBox_socket_buffer_size.SelectedItem.ToString)

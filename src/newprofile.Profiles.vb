@@ -51,15 +51,15 @@ Partial Public Class newprofile
         ' Any failure, such as a missing smtp_recipient table, is swallowed. The recipient box
         ' stays unchanged because its text is assigned only after the loop completes.
         Try
-            Dim email_array As New StringBuilder
+            Dim email_recipient As New StringBuilder
 
             For c As Int32 = 0 To dt.Rows.Count - 1
-                email_array.AppendLine(dt.Rows(c)("email").ToString)
+                email_recipient.AppendLine(dt.Rows(c)("email").ToString)
             Next
 
             ' AppendLine ends every address, the last included, with a line break. The Trim on
             ' save drops the trailing one, so a load followed by a save keeps the same recipients.
-            TextBox_smtp_email_recipient.Text = email_array.ToString
+            TextBox_smtp_email_recipient.Text = email_recipient.ToString
         Catch ex As Exception
 
         End Try
@@ -99,11 +99,11 @@ Partial Public Class newprofile
 
         ' This falls back to "2" when none of the four method buttons is checked. If several are
         ' checked, the highest-numbered one wins because each later test overwrites the value.
-        Dim proxy_method As String = CStr(2)
-        If RadioButton_proxy_method01.Checked = True Then proxy_method = CStr(1)
-        If RadioButton_proxy_method02.Checked = True Then proxy_method = CStr(2)
-        If RadioButton_proxy_method03.Checked = True Then proxy_method = CStr(3)
-        If RadioButton_proxy_method04.Checked = True Then proxy_method = CStr(4)
+        Dim proxy_method As String = "2"
+        If RadioButton_proxy_method01.Checked = True Then proxy_method = "1"
+        If RadioButton_proxy_method02.Checked = True Then proxy_method = "2"
+        If RadioButton_proxy_method03.Checked = True Then proxy_method = "3"
+        If RadioButton_proxy_method04.Checked = True Then proxy_method = "4"
 
         dtr_proxy("proxy_method") = proxy_method
         dtb_proxy.Rows.Add(dtr_proxy)
