@@ -13,7 +13,7 @@ Public Class GetIpAddress_details
         ' Returned unchanged if the host name cannot be read.
         Dim ipv4address As String = "unknow"
         Try
-            ipv4address = hostInfo.HostName.ToString
+            ipv4address = hostInfo.HostName
         Catch ex As Exception
 
         End Try
@@ -49,36 +49,34 @@ Public Class GetIpAddress_details
     End Function
 
     Public Shared Function getipaddress_fromhost(source As String) As String
-        Dim Msg As New System.Text.StringBuilder
+        Dim address_list As New System.Text.StringBuilder
 
         Try
-            Dim ReceiveFromRemoteSocket As Socket = Nothing
+            Dim hostEntry As System.Net.IPHostEntry = Nothing
+            hostEntry = System.Net.Dns.GetHostEntry(source)
 
-            Dim y As System.Net.IPHostEntry = Nothing
-            y = System.Net.Dns.GetHostEntry(source)
-
-            Dim ipx As System.Net.IPAddress
+            Dim address As System.Net.IPAddress
 
             ' One address per line, in the order DNS returned them. IPv4 and IPv6 entries can be
             ' mixed.
-            For Each ipx In y.AddressList
-                Msg.AppendLine(ipx.ToString)
+            For Each address In hostEntry.AddressList
+                address_list.AppendLine(address.ToString)
             Next
 
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
 
-        Return Msg.ToString
+        Return address_list.ToString
     End Function
 
     Public Shared Function getwebhostnametoipaddress(weburls As String) As String
         Dim ipv4address As String = ""
         Try
-            Dim s As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(weburls)
+            Dim hostEntry As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(weburls)
             ' Takes the first IPv4 address. With none, the exception is swallowed and an empty
             ' string is returned.
-            ipv4address = s.AddressList.First(Function(a) a.AddressFamily = AddressFamily.InterNetwork).ToString
+            ipv4address = hostEntry.AddressList.First(Function(a) a.AddressFamily = AddressFamily.InterNetwork).ToString
         Catch ex As Exception
 
         End Try
@@ -100,7 +98,7 @@ Public Class GetIpAddress_details
         Dim ipv4address As String = ""
         Try
             Dim addr() As IPAddress
-            addr = System.Net.Dns.GetHostAddresses(hostInfo.HostName.ToString)
+            addr = System.Net.Dns.GetHostAddresses(hostInfo.HostName)
             For i = 0 To addr.Length - 1
                 ipv4address += addr(i).ToString + "/"
             Next
@@ -117,7 +115,7 @@ Public Class GetIpAddress_details
             Dim reversedIP As IPAddress = IPAddress.Parse(targetip)
             ' Reverse lookup. A parse or lookup failure leaves "unknow".
             Dim targetHostEntry As IPHostEntry = Dns.GetHostEntry(reversedIP)
-            ipv4address = targetHostEntry.HostName.ToString
+            ipv4address = targetHostEntry.HostName
 
         Catch ex As Exception
 

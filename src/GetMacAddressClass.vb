@@ -25,11 +25,8 @@ Public Class GetMacAddressClass
     ''' </summary>
     Public Shared Function GetMacAddress(ByVal IPv4address As String) As String
         Dim strMACAddress As String = String.Empty
-        strMACAddress = ""
 
         Try
-            Dim _IPHostEntry As System.Net.IPHostEntry = Nothing
-
             Dim ipaTarget As System.Net.IPAddress
 
             ipaTarget = IPAddress.Parse(IPv4address)
@@ -92,7 +89,7 @@ Public Class GetMacAddressClass
         Return string_filter(mac)
     End Function
 
-    Public Shared Function GetThisComputerMACAddress_ipv4ipv63() As String
+    Public Shared Function GetThisComputerMACAddress_ipv4ipv6() As String
 
         ' Every interface is listed unfiltered, as two lines: the physical address, then the
         ' description. string_filter also uppercases the descriptions and removes their spaces.

@@ -19,13 +19,11 @@ Public Class IntHexBin_converter
     End Function
 
     Public Shared Function HexToBin(hex As String) As String
-        Dim inty As Integer = HexToInt(hex)
-        Return IntToBin(inty)
+        Return IntToBin(HexToInt(hex))
     End Function
 
     Public Shared Function BinToHex(bin As String) As String
-        Dim inty As Integer = BinToInt(bin)
-        Return IntToHex(inty)
+        Return IntToHex(BinToInt(bin))
     End Function
 
 End Class
