@@ -128,7 +128,7 @@ Public Class ctrl_type1
     ''' adds exactly one second per tick.
     ''' </summary>
     Private Sub ctrl_type1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Int_task()
+        Init_task()
         With Timer_duration
             .Enabled = True
             .Interval = 1000
@@ -144,7 +144,7 @@ Public Class ctrl_type1
     ''' tick handlers. Each call adds a handler, so a second call without the RemoveHandler in
     ''' apply_new_settings would run every check twice per tick.
     ''' </summary>
-    Public Sub Int_task()
+    Public Sub Init_task()
         load_animation_icon()
         ds = New DataSet
         ds.ReadXml(get_profile_path)
@@ -281,18 +281,18 @@ Public Class ctrl_type1
 
         End Try
 
-        'Returns a duration between the value of t1 and value of t2.
-        Dim t2 As DateTime
-        Dim t1 As DateTime
+        'Returns a duration between the value of start_time and value of now_time.
+        Dim now_time As DateTime
+        Dim start_time As DateTime
 
-        Dim t3 As TimeSpan
+        Dim elapsed As TimeSpan
         Dim final_time As DateTime
 
         Try
-            t1 = DateTime.Parse(task_duration_start)
-            t2 = System.DateTime.Now
-            t3 = DateTime.Parse(t2).Subtract(t1).Duration()
-            final_time = New DateTime(t3.Ticks)
+            start_time = DateTime.Parse(task_duration_start)
+            now_time = System.DateTime.Now
+            elapsed = DateTime.Parse(now_time).Subtract(start_time).Duration()
+            final_time = New DateTime(elapsed.Ticks)
         Catch ex As Exception
 
         End Try
@@ -308,10 +308,10 @@ Public Class ctrl_type1
         Try
             If status_error = False Then
                 task_duration_running_seconds = task_duration_running_seconds.AddSeconds(1)
-                change_statue_icon(False)
+                change_status_icon(False)
             Else
                 task_duration_stop_seconds = task_duration_stop_seconds.AddSeconds(1)
-                change_statue_icon(True)
+                change_status_icon(True)
             End If
 
             ' The counters start at DateTime.MinValue (year 1, month 1, day 1), so subtracting 1
@@ -336,7 +336,7 @@ Public Class ctrl_type1
         icon_socket_off = My.Resources.disconnect
     End Sub
 
-    Public Sub change_statue_icon(ByVal b As Boolean) 'status_error
+    Public Sub change_status_icon(ByVal b As Boolean) 'status_error
         Try
             ToolStripButton_home.Image = Nothing
         Catch ex As Exception
@@ -388,7 +388,7 @@ Public Class ctrl_type1
     ''' </summary>
     Public Function get_webproxy() As WebProxy
         Dim port As Integer = Nothing
-        Dim taskUrl As String = database.get_datatable_value(ds.Tables("proxy"), "proxy_address")
+        Dim proxy_address As String = database.get_datatable_value(ds.Tables("proxy"), "proxy_address")
         Dim bypassproxy As Boolean = True
         Dim easyproxy As New WebProxy
 
@@ -396,19 +396,19 @@ Public Class ctrl_type1
             Select Case database.get_datatable_value(ds.Tables("proxy"), "proxy_method")
                 Case "1"
                     With easyproxy
-                        .Address = New Uri(taskUrl)
+                        .Address = New Uri(proxy_address)
                     End With
                 Case "2"
                     With easyproxy
-                        .Address = New Uri(taskUrl)
+                        .Address = New Uri(proxy_address)
                         .BypassProxyOnLocal = bypassproxy
                     End With
                 Case "3"
                     port = CInt(database.get_datatable_value(ds.Tables("proxy"), "port"))
-                    easyproxy = New WebProxy(taskUrl, port)
+                    easyproxy = New WebProxy(proxy_address, port)
                 Case "4"
                     With easyproxy
-                        .Address = New Uri(taskUrl)
+                        .Address = New Uri(proxy_address)
                         .BypassProxyOnLocal = bypassproxy
                         .Credentials = get_NetworkCredential()
                     End With
@@ -441,20 +441,19 @@ Public Class ctrl_type1
 
         Try
             If CBool(database.get_datatable_value(ds.Tables("proxy"), "proxy_enable")) = True Then
-                Dim prnt As System.Net.NetworkCredential
+                Dim credential As System.Net.NetworkCredential
                 If database.get_datatable_value(ds.Tables("proxy"), "proxy_config_user").ToLower = "true" Then
                     If (database.get_datatable_value(ds.Tables("proxy"), "domain")).Length > 0 Then
-                        prnt = New NetworkCredential(database.get_datatable_value(ds.Tables("proxy"), "username"), database.get_datatable_value(ds.Tables("proxy"), "password"), database.get_datatable_value(ds.Tables("proxy"), "domain"))
+                        credential = New NetworkCredential(database.get_datatable_value(ds.Tables("proxy"), "username"), database.get_datatable_value(ds.Tables("proxy"), "password"), database.get_datatable_value(ds.Tables("proxy"), "domain"))
                     Else
-                        prnt = New NetworkCredential(database.get_datatable_value(ds.Tables("proxy"), "username"), database.get_datatable_value(ds.Tables("proxy"), "password"))
+                        credential = New NetworkCredential(database.get_datatable_value(ds.Tables("proxy"), "username"), database.get_datatable_value(ds.Tables("proxy"), "password"))
                     End If
                     Dim easyproxy As New WebProxy
-                    easyproxy.Credentials = prnt
+                    easyproxy.Credentials = credential
                     wr.Proxy = easyproxy
                 Else
                     ' 方法 1 - 自動抓取代理 在有些中國立場的網站有機會出現錯誤。
-                    Dim RequestProxy As IWebProxy = WebRequest.GetSystemWebProxy
-                    wr.Proxy = RequestProxy
+                    wr.Proxy = WebRequest.GetSystemWebProxy
                 End If
             Else ' no proxy
                 If taskUrl.ToLower.StartsWith("https") Then
@@ -505,7 +504,6 @@ Public Class ctrl_type1
 
         Dim event_msg As String = ""
         With ds.Tables("events")
-            Dim SB As New StringBuilder
             For i = 0 To .Rows.Count - 1
                 If Response_word.Contains(.Rows(i)("event").ToString) Then
                     event_msg = .Rows(i)("event").ToString
@@ -549,8 +547,7 @@ Public Class ctrl_type1
                 If CBool(database.get_datatable_value(ds.Tables("proxy"), "proxy_config_user")) = True Then
                     newWebRequest.Proxy = get_webproxy()
                 Else
-                    Dim RequestProxy As IWebProxy = WebRequest.GetSystemWebProxy
-                    newWebRequest.Proxy = RequestProxy
+                    newWebRequest.Proxy = WebRequest.GetSystemWebProxy
                 End If
             End If
 
@@ -607,7 +604,6 @@ Public Class ctrl_type1
 
         event_msg = ""
         With ds.Tables("events")
-            Dim SB As New StringBuilder
             ' The last matching row wins: if both "error" and "fail" occur, event_msg is "fail".
             ' String.Contains("") is True, so an event row with empty text matches every response,
             ' including the empty one left after a failed request.
@@ -717,26 +713,26 @@ Public Class ctrl_type1
             isHostname = False  ' not hostname, is ip address
         End Try
 
-        Dim p As DataTable = ds.Tables("ports")
+        Dim ports As DataTable = ds.Tables("ports")
         ' Each ports row is checked and reported on its own. Rows whose socket_type or
         ' protocol_type is not one of the handled values are skipped without a report. Stream with
         ' Udp is passed on as is, and the Socket constructor's exception is reported as yellow.
-        For A As Integer = 0 To p.Rows.Count - 1
-            Dim p_port As Integer = CInt(p.Rows(A)("port_no").ToString)
-            Dim p_sockettype As String = p.Rows(A)("socket_type").ToString.ToLower
+        For i As Integer = 0 To ports.Rows.Count - 1
+            Dim p_port As Integer = CInt(ports.Rows(i)("port_no").ToString)
+            Dim p_sockettype As String = ports.Rows(i)("socket_type").ToString.ToLower
             Select Case p_sockettype
                 Case "stream"
-                    If p.Rows(A)("protocol_type").ToString.ToLower = "udp" Then
+                    If ports.Rows(i)("protocol_type").ToString.ToLower = "udp" Then
                         ConnectSocket(monitoring_url, get_socket_type(socket_item.stream), get_socket_protocal(socket_item.udp), p_port, isHostname, profile_name, dateNow)
                     End If
-                    If p.Rows(A)("protocol_type").ToString.ToLower = "tcp" Then
+                    If ports.Rows(i)("protocol_type").ToString.ToLower = "tcp" Then
                         ConnectSocket(monitoring_url, get_socket_type(socket_item.stream), get_socket_protocal(socket_item.tcp), p_port, isHostname, profile_name, dateNow)
                     End If
                 Case "dgram"
-                    If p.Rows(A)("protocol_type").ToString.ToLower = "udp" Then
+                    If ports.Rows(i)("protocol_type").ToString.ToLower = "udp" Then
                         ConnectSocket(monitoring_url, get_socket_type(socket_item.dgram), get_socket_protocal(socket_item.udp), p_port, isHostname, profile_name, dateNow)
                     End If
-                    If p.Rows(A)("protocol_type").ToString.ToLower = "tcp" Then
+                    If ports.Rows(i)("protocol_type").ToString.ToLower = "tcp" Then
                         ConnectSocket(monitoring_url, get_socket_type(socket_item.dgram), get_socket_protocal(socket_item.tcp), p_port, isHostname, profile_name, dateNow)
                     End If
             End Select
@@ -780,7 +776,7 @@ Public Class ctrl_type1
         Dim ttl As Integer = (CInt(database.get_datatable_value(ds.Tables("ports"), "ttl")))
         Dim bind_status As Boolean = (CBool(database.get_datatable_value(ds.Tables("ports"), "bind")))
         Dim buffer_size As Integer = (CInt(database.get_datatable_value(ds.Tables("ports"), "buffer_size"))) * 1024
-        Dim dontFramget As Boolean = (CBool(database.get_datatable_value(ds.Tables("ports"), "dont_fragment")))
+        Dim dont_fragment As Boolean = (CBool(database.get_datatable_value(ds.Tables("ports"), "dont_fragment")))
 
         Try
             If ishost Then
@@ -830,7 +826,7 @@ Public Class ctrl_type1
                 s.ExclusiveAddressUse = bind_status
                 s.ReceiveBufferSize = buffer_size
                 s.SendBufferSize = buffer_size
-                s.DontFragment = dontFramget
+                s.DontFragment = dont_fragment
 
                 s.Connect(ipe)
                 If s.Connected Then
@@ -898,18 +894,9 @@ Public Class ctrl_type1
     ''' and above are not included. Milliseconds are written with three digits.
     ''' </summary>
     Public Function get_time_span(ByVal point As DateTime) As String
-        Dim t2 As DateTime
-        Dim t1 As DateTime
+        Dim elapsed As TimeSpan = System.DateTime.Now.Subtract(point).Duration()
 
-        Dim t3 As TimeSpan
-        Dim final_time As DateTime
-
-        t1 = point
-        t2 = System.DateTime.Now
-        t3 = t2.Subtract(t1).Duration()
-        final_time = New DateTime(t3.Ticks)
-
-        get_time_span = String.Format("{0}.{1:000}", t3.Seconds, t3.Milliseconds)
+        get_time_span = String.Format("{0}.{1:000}", elapsed.Seconds, elapsed.Milliseconds)
     End Function
 
     ''' <summary>
@@ -921,8 +908,8 @@ Public Class ctrl_type1
     Public Sub ShowProgress(ByVal message01 As String, ByVal message02 As String, ByVal message03 As String, Optional ByVal message04 As String = "", Optional ByVal message05 As String = "", Optional ByVal message06 As String = "", Optional ByVal message07 As String = "", Optional ByVal message08 As String = "0")
 
         Dim e As EventArgs = New MyProgressEvents(message01, message02, message03, message04, message05, message06, message07, message08, "", "", "", "", "", "", "")
-        Dim C() As Object = {Me, e}
-        BeginInvoke(New MyProgressEventsHandler(AddressOf UpdateUI), C)
+        Dim args As Object() = {Me, e}
+        BeginInvoke(New MyProgressEventsHandler(AddressOf UpdateUI), args)
 
     End Sub
 
@@ -1179,8 +1166,8 @@ Public Class ctrl_type1
     End Sub
 
     ''' <summary>
-    ''' The handler must be removed before Int_task re-reads the file. ds still holds the old
-    ''' everyseconds value, which chose the handler Int_task added. Int_task then adds a new one.
+    ''' The handler must be removed before Init_task re-reads the file. ds still holds the old
+    ''' everyseconds value, which chose the handler Init_task added. Init_task then adds a new one.
     ''' </summary>
     Public Sub apply_new_settings()
         Timer1.Stop()
@@ -1192,7 +1179,7 @@ Public Class ctrl_type1
 
         update_ctrl_current_status("apply new settings")
 
-        Int_task()
+        Init_task()
         Me.ToolStripMenuItem_apply.Visible = False
     End Sub
 
