@@ -14,19 +14,19 @@ Public Class event_viewer
     ''' Holds the inclusive start and end row indexes of one page in the cached table.
     ''' </summary>
     Structure log_paging
-        Private value1 As Long, value2 As Long
-        Sub New(ByVal value_1 As Long, ByVal value_2 As Long)
-            value1 = value_1
-            value2 = value_2
+        Private first_row As Long, last_row As Long
+        Sub New(ByVal first As Long, ByVal last As Long)
+            first_row = first
+            last_row = last
         End Sub
-        Friend ReadOnly Property get_value1() As Long
+        Friend ReadOnly Property get_first_row() As Long
             Get
-                Return value1
+                Return first_row
             End Get
         End Property
-        Friend ReadOnly Property get_value2() As Long
+        Friend ReadOnly Property get_last_row() As Long
             Get
-                Return value2
+                Return last_row
             End Get
         End Property
     End Structure
@@ -35,14 +35,14 @@ Public Class event_viewer
     ''' index.
     ''' </summary>
     Structure logLists
-        Private id As String, value1 As String
+        Private id As String, value As String
         Sub New(ByVal name As String, ByVal _value As String)
             id = name
-            value1 = _value
+            value = _value
         End Sub
         Friend ReadOnly Property get_value() As String
             Get
-                Return value1
+                Return value
             End Get
         End Property
         Friend ReadOnly Property get_id() As String
@@ -55,14 +55,14 @@ Public Class event_viewer
     ''' Holds the caption and tab index of one navigation entry.
     ''' </summary>
     Structure listbutton
-        Private id As String, value1 As Integer
+        Private id As String, value As Integer
         Sub New(ByVal name As String, ByVal tab_value As Integer)
             id = name
-            value1 = tab_value
+            value = tab_value
         End Sub
         Friend ReadOnly Property get_value() As Integer
             Get
-                Return value1
+                Return value
             End Get
         End Property
         Friend ReadOnly Property get_id() As String
@@ -143,8 +143,8 @@ Public Class event_viewer
             Next
 
             For Each item In loglists_file
-                Dim df As logLists = item
-                ToolStripComboBox_log_db.Items.Add(df.get_id)
+                Dim log_list As logLists = item
+                ToolStripComboBox_log_db.Items.Add(log_list.get_id)
             Next
 
             ' With no log files this index is out of range, and the error goes to the message box.
@@ -347,31 +347,29 @@ Public Class event_viewer
 
         page_log_paging = New ArrayList
         Dim startvalue As Long = ds_full_log_cache_table.Rows.Count - 1
-        Dim s_s As Long = startvalue, e_e As Long = startvalue
+        Dim first_row As Long = startvalue, last_row As Long = startvalue
         ' An empty table gives startvalue -1 and takes the Else branch. The result is the single
         ' page (0,-1), which datatable_page_default walks zero times.
         If startvalue > page_size Then
 
-            While s_s <> 0
-                e_e = e_e
-                s_s = e_e - page_size
-                If s_s < 0 Then
-                    s_s = 0
+            While first_row <> 0
+                first_row = last_row - page_size
+                If first_row < 0 Then
+                    first_row = 0
                 End If
 
-                page_log_paging.Add(New log_paging(s_s, e_e))
+                page_log_paging.Add(New log_paging(first_row, last_row))
 
-                If s_s <> 0 Then
-                    e_e = s_s - 1
+                If first_row <> 0 Then
+                    last_row = first_row - 1
                 End If
 
             End While
 
         Else
 
-            e_e = e_e
-            s_s = 0
-            page_log_paging.Add(New log_paging(s_s, e_e))
+            first_row = 0
+            page_log_paging.Add(New log_paging(first_row, last_row))
 
         End If
 
@@ -384,7 +382,7 @@ Public Class event_viewer
         ListView_Log_page.Items.Clear()
 
         ' Rows within a page are added in ascending index order.
-        For t = log_pages.get_value1 To log_pages.get_value2
+        For t = log_pages.get_first_row To log_pages.get_last_row
             datatable_process_rows(t)
         Next
 
@@ -454,7 +452,6 @@ Public Class event_viewer
 
         Next
 
-        ds_full_log_cache_table = New DataTable
         ds_full_log_cache_table = _dt
     End Sub
     Sub datatable_reprocess_table_with_filter_source(ByVal x As XElement)
@@ -481,12 +478,11 @@ Public Class event_viewer
 
         Next
 
-        ds_full_log_cache_table = New DataTable
         ds_full_log_cache_table = _dt
     End Sub
     Sub datatable_reprocess_table_with_filter_source_date_range_and_colorcode(ByVal x As XElement)
-        Dim object_value_01 As String = ComboBox_filter_selected_object_02.SelectedItem.ToString()
-        Dim object_value_03 As String = ComboBox_filter_selected_color_01.SelectedItem.ToString()
+        Dim source_value As String = ComboBox_filter_selected_object_02.SelectedItem.ToString()
+        Dim color_value As String = ComboBox_filter_selected_color_01.SelectedItem.ToString()
         Dim initial_date As DateTime = DateTimePicker_filter_03.Value
         Dim end_date As DateTime = DateTimePicker_filter_04.Value
         ' Formatting and reparsing drops fractional seconds, so the bounds are whole seconds. Both
@@ -508,7 +504,7 @@ Public Class event_viewer
         ' or red, whereas col_bg_color ignores case.
         For Each _xe As XElement In _
                 From c In _
-                    x.Descendants("event_log") Where (CStr(c.Element("source")) = object_value_01) And (CStr(c.Element("status_code")) = object_value_03) And (DateTime.Compare(DateTime.Parse(c.Element("datetime")), start_datetime) >= 0) And (DateTime.Compare(DateTime.Parse(c.Element("datetime")), end_datetime) <= 0)
+                    x.Descendants("event_log") Where (CStr(c.Element("source")) = source_value) And (CStr(c.Element("status_code")) = color_value) And (DateTime.Compare(DateTime.Parse(c.Element("datetime")), start_datetime) >= 0) And (DateTime.Compare(DateTime.Parse(c.Element("datetime")), end_datetime) <= 0)
             'add rows
             _row = _dt.NewRow
             For Each _xec As XElement In _xe.Descendants
@@ -519,11 +515,10 @@ Public Class event_viewer
 
         Next
 
-        ds_full_log_cache_table = New DataTable
         ds_full_log_cache_table = _dt
     End Sub
     Sub datatable_reprocess_table_with_filter_source_date_range(ByVal x As XElement)
-        Dim object_value_01 As String = ComboBox_filter_selected_object_01.SelectedItem.ToString()
+        Dim source_value As String = ComboBox_filter_selected_object_01.SelectedItem.ToString()
 
         Dim initial_date As DateTime = DateTimePicker_filter_01.Value
         Dim end_date As DateTime = DateTimePicker_filter_02.Value
@@ -542,7 +537,7 @@ Public Class event_viewer
         ' the whole load in the caller's Catch.
         For Each _xe As XElement In _
                 From c In _
-                    x.Descendants("event_log") Where (CStr(c.Element("source")) = object_value_01) And (DateTime.Compare(DateTime.Parse(c.Element("datetime")), start_datetime) >= 0) And (DateTime.Compare(DateTime.Parse(c.Element("datetime")), end_datetime) <= 0)
+                    x.Descendants("event_log") Where (CStr(c.Element("source")) = source_value) And (DateTime.Compare(DateTime.Parse(c.Element("datetime")), start_datetime) >= 0) And (DateTime.Compare(DateTime.Parse(c.Element("datetime")), end_datetime) <= 0)
             'add rows
             _row = _dt.NewRow
             For Each _xec As XElement In _xe.Descendants
@@ -553,7 +548,6 @@ Public Class event_viewer
 
         Next
 
-        ds_full_log_cache_table = New DataTable
         ds_full_log_cache_table = _dt
     End Sub
     Sub datatable_reprocess_table_with_filter_add_source_combo(ByVal x As XElement)
@@ -689,11 +683,11 @@ Public Class event_viewer
             ' This checks the fixed current-log files, not the log chosen in the combo.
             If log_file_exits("logfile.xml") = True Then
 
-                Dim file02 As String = "logfile.xml"
+                Dim log_file As String = "logfile.xml"
                 ' Relies on loglists_file and the combo items sharing the same order and indexes.
                 ' Load_log_list fills both in one pass, and reload_log_list clears them together.
-                Dim exsysfiles As logLists = loglists_file(ToolStripComboBox_log_db.SelectedIndex)
-                file02 = String.Format("{0}", exsysfiles.get_value)
+                Dim selected_log As logLists = loglists_file(ToolStripComboBox_log_db.SelectedIndex)
+                log_file = String.Format("{0}", selected_log.get_value)
 
                 Dim settings As New XmlReaderSettings()
                 settings.ValidationType = ValidationType.None
@@ -709,7 +703,7 @@ Public Class event_viewer
                     ds_full_log_cache_table = New DataTable
                     ' FileShare.Read makes this open fail while another process holds the file for
                     ' writing. The filter branches below open with ReadWrite.
-                    Dim sr As New StreamReader(New FileStream(String.Format("{0}\{1}", spath_log_location, file02), FileMode.Open, FileAccess.Read, FileShare.Read))
+                    Dim sr As New StreamReader(New FileStream(String.Format("{0}\{1}", spath_log_location, log_file), FileMode.Open, FileAccess.Read, FileShare.Read))
                     Using xr As XmlReader = XmlReader.Create(sr, settings)
                         Dim x As XElement = XElement.Load(xr)
 
@@ -722,7 +716,7 @@ Public Class event_viewer
 
                 If RadioButton_filter_01.Checked = True Then
 
-                    Dim sr As New StreamReader(New FileStream(String.Format("{0}\{1}", spath_log_location, file02), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+                    Dim sr As New StreamReader(New FileStream(String.Format("{0}\{1}", spath_log_location, log_file), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
                     Using xr As XmlReader = XmlReader.Create(sr, settings)
                         Dim x As XElement = XElement.Load(xr)
 
@@ -733,7 +727,7 @@ Public Class event_viewer
                 End If
                 If RadioButton_filter_02.Checked = True Then
 
-                    Dim sr As New StreamReader(New FileStream(String.Format("{0}\{1}", spath_log_location, file02), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+                    Dim sr As New StreamReader(New FileStream(String.Format("{0}\{1}", spath_log_location, log_file), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
                     Using xr As XmlReader = XmlReader.Create(sr, settings)
                         Dim x As XElement = XElement.Load(xr)
 
@@ -744,7 +738,7 @@ Public Class event_viewer
                 End If
                 If RadioButton_filter_03.Checked = True Then
 
-                    Dim sr As New StreamReader(New FileStream(String.Format("{0}\{1}", spath_log_location, file02), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+                    Dim sr As New StreamReader(New FileStream(String.Format("{0}\{1}", spath_log_location, log_file), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
                     Using xr As XmlReader = XmlReader.Create(sr, settings)
                         Dim x As XElement = XElement.Load(xr)
 
@@ -920,10 +914,8 @@ Public Class event_viewer
                         x.Descendants("event_log")
 
                 html_str.AppendLine("<tr>")
-                Dim temp_col_name As String = ""
                 For Each xec As XElement In xe.Descendants
 
-                    temp_col_name = xec.Name.ToString
                     html_str.Append(vbTab)
                     html_str.Append("<td>")
                     html_str.Append(xec.Value)
@@ -960,7 +952,7 @@ Public Class event_viewer
 
         Try
 
-        Dim html_str As New Text.StringBuilder
+        Dim txt_str As New Text.StringBuilder
 
         Dim dataSet As New DataSet("log")
         dataSet.Tables.Add(ds_full_log_cache_table.Copy())
@@ -969,29 +961,26 @@ Public Class event_viewer
 
         For Each xe As XElement In x.Descendants.First.Descendants
 
-            html_str.Append(xe.Name.ToString)
-            html_str.Append("|")
+            txt_str.Append(xe.Name.ToString)
+            txt_str.Append("|")
         Next
-        html_str.AppendLine("")
+        txt_str.AppendLine("")
         For Each xe As XElement In _
                 From c In _
                     x.Descendants("event_log")
 
-            Dim temp_col_name As String = ""
             For Each xec As XElement In xe.Descendants
 
-                temp_col_name = xec.Name.ToString
-
-                html_str.Append(xec.Value)
-                html_str.Append("|")
+                txt_str.Append(xec.Value)
+                txt_str.Append("|")
             Next
-            html_str.AppendLine("")
+            txt_str.AppendLine("")
 
         Next
 
         Dim sw As StreamWriter = New StreamWriter(spath, False)
 
-        sw.Write(html_str.ToString())
+        sw.Write(txt_str.ToString())
 
         sw.Flush()
         sw.Close()
