@@ -476,8 +476,6 @@ Public Class system_settings
         Dim ds As New DataSet
         ds.ReadXml(get_profile_path)
 
-        Dim dt As DataTable = ds.Tables("options")
-
         Me.datatable_logevent_load(ds.Tables("log_event"))
         Me.datatable_proxy_load(ds.Tables("proxy"))
         Me.datatable_smtp_load(ds.Tables("smtp"))
@@ -489,16 +487,16 @@ Public Class system_settings
 
     Structure listbutton
         Private id As String
-        Private value1 As Integer
+        Private value As Integer
 
         Sub New(name As String, tab_value As Integer)
             id = name
-            value1 = tab_value
+            value = tab_value
         End Sub
 
         Friend ReadOnly Property get_value As Integer
             Get
-                Return value1
+                Return value
             End Get
         End Property
         Friend ReadOnly Property get_id As String
@@ -598,10 +596,10 @@ Public Class system_settings
 
         End With
 
-        Dim ioo As New IO.StreamWriter(output_xml, False)
-        ioo.Write(sb.ToString)   'write to file
-        ioo.Flush()              'write
-        ioo.Close()
+        Dim xml_writer As New IO.StreamWriter(output_xml, False)
+        xml_writer.Write(sb.ToString)   'write to file
+        xml_writer.Flush()              'write
+        xml_writer.Close()
 
     End Sub
 
@@ -648,16 +646,16 @@ Public Class system_settings
             '---------------------------------------------------------------------------------------------------------
             Me.ShowProgress("geo", "process", return_format_folder, "", "", "", "", "0")
 
-            Dim reader1 As New IO.StreamReader(csv)
-            Dim iii As Integer = 0
+            Dim csv_reader As New IO.StreamReader(csv)
+            Dim batch_rows As Integer = 0
 
             Dim loadcount As Long = 0
 
             Dim stb As New StringBuilder
-            While reader1.Peek() >= 0
+            While csv_reader.Peek() >= 0
 
                 Dim line As String = ""
-                line = reader1.ReadLine().Trim
+                line = csv_reader.ReadLine().Trim
 
                 Dim parts() As String = line.Split(Chr(44)) ' comma ,
 
@@ -687,16 +685,16 @@ Public Class system_settings
 
                 loadcount = loadcount + 1
 
-                iii = iii + 1
+                batch_rows = batch_rows + 1
 
-                If iii >= 2000 Then
-                    iii = 0
+                If batch_rows >= 2000 Then
+                    batch_rows = 0
 
                     'flush buffer to file
-                    Dim ioostatus As New IO.StreamWriter(return_format_txt, True)
-                    ioostatus.Write(stb.ToString)   'write to file
-                    ioostatus.Flush()
-                    ioostatus.Close()
+                    Dim batch_writer As New IO.StreamWriter(return_format_txt, True)
+                    batch_writer.Write(stb.ToString)   'write to file
+                    batch_writer.Flush()
+                    batch_writer.Close()
 
                     stb.Remove(0, stb.Length)
                     stb = New StringBuilder
@@ -707,11 +705,11 @@ Public Class system_settings
                 End If
 
                 If geo_highspeed_process = False Then
-                    If iii > 1700 Then
+                    If batch_rows > 1700 Then
                         Threading.Thread.Sleep(10)
                     End If
                 Else
-                    If iii > 50000 Then
+                    If batch_rows > 50000 Then
                         Threading.Thread.Sleep(2000)
                     End If
                 End If
@@ -722,11 +720,11 @@ Public Class system_settings
             End While
 
             'flush the rest of the buffer to file
-            Dim ioorest As New IO.StreamWriter(return_format_txt, True)
-            ioorest.Write(stb.ToString)
-            ioorest.Close()
+            Dim rest_writer As New IO.StreamWriter(return_format_txt, True)
+            rest_writer.Write(stb.ToString)
+            rest_writer.Close()
 
-            reader1.Close()
+            csv_reader.Close()
 
             Me.ShowProgress("geo", "done", "", "", "", "", "", "0")
             MsgBox("geolocation database update success. this dialog will close after this message")
@@ -820,16 +818,16 @@ Public Class system_settings
 
     Structure geo_lat_lit
         Private id As String
-        Private value1 As String
+        Private value As String
 
         Sub New(name As String, _value As String)
             id = name
-            value1 = _value
+            value = _value
         End Sub
 
         Friend ReadOnly Property get_value As String
             Get
-                Return value1
+                Return value
             End Get
         End Property
         Friend ReadOnly Property get_id As String
