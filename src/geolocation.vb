@@ -41,11 +41,11 @@ Public Class geolocation
             ' Show runs the form's load handler before create_system_settings is called. The read
             ' that follows expects that call to have written system_settings.xml at the same data
             ' path.
-            Dim f As New system_settings
-            f.Visible = False
-            f.Show()
-            f.create_system_settings()
-            f.Close()
+            Dim system_settings_frm As New system_settings
+            system_settings_frm.Visible = False
+            system_settings_frm.Show()
+            system_settings_frm.create_system_settings()
+            system_settings_frm.Close()
             ds_system_settings.ReadXml(String.Format("{0}{1}", database.get_data_path(), "system_settings.xml"))
         End If
     End Sub
@@ -113,11 +113,11 @@ Public Class geolocation
             Dim ip_list_from_host As String = GetIpAddress_details.getipaddress_fromhost(TextBox_target.Text)
             ' Entries are split on line feed, so a preceding carriage return stays in the entry.
             ' The copy and geodata handlers trim the selected item before use.
-            Dim ip() As String = ip_list_from_host.Split(Chr(10))
+            Dim addresses() As String = ip_list_from_host.Split(Chr(10))
             With ComboBox_iplist
                 .Items.Clear()
-                For Each ip2 As String In ip
-                    .Items.Add(ip2)
+                For Each address As String In addresses
+                    .Items.Add(address)
                 Next
                 If .Items.Count <> -1 Then
                     ' Split always returns at least one element, so the list is never empty here
@@ -132,7 +132,7 @@ Public Class geolocation
     Private Sub LinkLabel_map03_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_map03.LinkClicked
         Try
             If TextBox_target_ip.Text.Trim.Length > 0 Then
-                Dim ipaddress As String = TextBox_target_ip.Text.Trim.ToString()
+                Dim ipaddress As String = TextBox_target_ip.Text.Trim
                 ' Only the <ipaddress> placeholder of the "external" template is filled.
                 ' Process.Start hands the string to the shell's default handler.
                 Dim urlmaxmind As String = mapurl_external.Replace("<ipaddress>", ipaddress)
@@ -158,9 +158,9 @@ Public Class geolocation
             If ListView_geo_data01.Items.Count <> -1 Then
                 ' Only the first row is used. An empty list throws at Items(0) and the click does
                 ' nothing.
-                Dim ipaddress As String = ListView_geo_data01.Items(0).SubItems(0).Text.ToString
-                Dim lat As String = ListView_geo_data01.Items(0).SubItems(3).Text.ToString
-                Dim lng As String = ListView_geo_data01.Items(0).SubItems(4).Text.ToString
+                Dim ipaddress As String = ListView_geo_data01.Items(0).SubItems(0).Text
+                Dim lat As String = ListView_geo_data01.Items(0).SubItems(3).Text
+                Dim lng As String = ListView_geo_data01.Items(0).SubItems(4).Text
                 ' The template comes from the "internal" setting. Each placeholder is replaced
                 ' literally, and a placeholder missing from the template leaves the URL unchanged.
                 Dim urlinternal As String = mapurl_internal.Replace("<latitude>", lat).Replace("<longitude>", lng).Replace("<text>", ipaddress)
@@ -173,9 +173,9 @@ Public Class geolocation
     Private Sub LinkLabel_map01_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel_map01.LinkClicked
         Try
             If ListView_geo_data.Items.Count <> -1 Then
-                Dim ipaddress As String = ListView_geo_data.Items(0).SubItems(0).Text.ToString
-                Dim lat As String = ListView_geo_data.Items(0).SubItems(3).Text.ToString
-                Dim lng As String = ListView_geo_data.Items(0).SubItems(4).Text.ToString
+                Dim ipaddress As String = ListView_geo_data.Items(0).SubItems(0).Text
+                Dim lat As String = ListView_geo_data.Items(0).SubItems(3).Text
+                Dim lng As String = ListView_geo_data.Items(0).SubItems(4).Text
                 Dim urlinternal As String = mapurl_internal.Replace("<latitude>", lat).Replace("<longitude>", lng).Replace("<text>", ipaddress)
                 Process.Start(urlinternal)
             End If
@@ -189,7 +189,7 @@ Public Class geolocation
             ' is checked.
             Dim file_to_process As String = String.Format("{0}\{1}", Application.StartupPath, "hip_ip4_city_lat_lng.csv")
             If Not IO.File.Exists(file_to_process) Then
-                Dim r As MsgBoxResult = MsgBox("Sorry, internal database not found")
+                MsgBox("Sorry, internal database not found")
                 Exit Sub
             End If
 
@@ -207,7 +207,6 @@ Public Class geolocation
                 ' open for writing.
                 Dim stream_process As New IO.StreamReader(New IO.FileStream(String.Format("{0}\{1}", Application.StartupPath, "hip_ip4_city_lat_lng.csv"), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite))
                 Dim linecount As Long = 0
-                Dim process_data As New Text.StringBuilder
                 Dim found_data As Boolean = False
                 Dim lineRead As String
                 Dim split_line() As String
@@ -219,7 +218,7 @@ Public Class geolocation
                     ' four comma-separated fields. That line is still compared as data below.
                     If split_line.Length <> 4 And linecount = 0 Then
                         stream_process.Close()
-                        Dim v As MsgBoxResult = MsgBox("Sorry, i guess the database is not suitable")
+                        MsgBox("Sorry, i guess the database is not suitable")
                         Exit Sub
                     End If
 
@@ -265,7 +264,7 @@ Public Class geolocation
         Try
             Dim file_to_process As String = String.Format("{0}\{1}", Application.StartupPath, "hip_ip4_city_lat_lng.csv")
             If Not IO.File.Exists(file_to_process) Then
-                Dim r As MsgBoxResult = MsgBox("Sorry, internal database not found")
+                MsgBox("Sorry, internal database not found")
                 Exit Sub
             End If
 
@@ -279,7 +278,6 @@ Public Class geolocation
 
                 Dim stream_process As New IO.StreamReader(New IO.FileStream(file_to_process, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite))
                 Dim linecount As Long = 0
-                Dim process_data As New Text.StringBuilder
                 Dim found_data As Boolean = False
                 Dim lineRead As String
                 Dim split_line() As String
@@ -289,7 +287,7 @@ Public Class geolocation
                     split_line = lineRead.Split(",")
                     If split_line.Length <> 4 And linecount = 0 Then
                         stream_process.Close()
-                        Dim v As MsgBoxResult = MsgBox("Sorry, i guess the database is not suitable")
+                        MsgBox("Sorry, i guess the database is not suitable")
                         Exit Sub
                     End If
 
@@ -345,7 +343,7 @@ Public Class geolocation
 
         End While
         process_linecount.Close()
-        Dim b As MsgBoxResult = MsgBox(process_data.ToString())
+        MsgBox(process_data.ToString())
 
     End Sub
 
@@ -375,7 +373,7 @@ Public Class geolocation
             Next
             ListView_geo_data.Items.Add(item)
         Else
-            Dim r As MsgBoxResult = MsgBox("Sorry, no data found")
+            MsgBox("Sorry, no data found")
         End If
 
 
@@ -385,16 +383,16 @@ Public Class geolocation
     ''' Immutable name/value pair. Both fields are set only by the constructor.
     ''' </summary>
     Public Structure geo_lat_lit
-        Private id, value1 As String
+        Private id, value As String
 
         Public Sub New(ByVal name As String, ByVal _value As String)
             id = name
-            value1 = _value
+            value = _value
         End Sub
 
         Friend ReadOnly Property get_value As String
             Get
-                Return value1
+                Return value
             End Get
         End Property
         Friend ReadOnly Property get_id As String
@@ -411,7 +409,7 @@ Public Class geolocation
     ''' its message).
     ''' </summary>
     Public Function search_huge_xml() As System.Xml.Linq.XElement
-        Dim d_xml As System.Xml.Linq.XElement = Nothing
+        Dim match As System.Xml.Linq.XElement = Nothing
         Dim ipv4 As String = ComboBox_iplist.SelectedItem.ToString().Trim()
         Dim ipv4code As String = ipv4toipv4code(ipv4)
         Dim item As New ListViewItem(ipv4)
@@ -428,20 +426,20 @@ Public Class geolocation
                 While (reader.Read())
                     If (reader.NodeType = XmlNodeType.Element And reader.NodeType <> XmlNodeType.EndElement) _
                         AndAlso (reader.Name.Trim().Length <> -1) AndAlso (reader.Name.ToLower = "data") Then
-                        Dim v As Xml.Linq.XElement = TryCast(XNode.ReadFrom(reader), XElement)
-                        If Not v Is Nothing AndAlso CStr(v.Element("ipcode")).Trim = ipv4code Then
-                            d_xml = v
+                        Dim data_element As Xml.Linq.XElement = TryCast(XNode.ReadFrom(reader), XElement)
+                        If Not data_element Is Nothing AndAlso CStr(data_element.Element("ipcode")).Trim = ipv4code Then
+                            match = data_element
                             Exit While
                         End If
                     End If
                 End While
             End Using
         Catch ex As Exception
-            Dim r As MsgBoxResult = MsgBox(ex.Message & ex.StackTrace)
+            MsgBox(ex.Message & ex.StackTrace)
         End Try
         sr.Close()
 
-        Return d_xml
+        Return match
 
     End Function
 
@@ -449,15 +447,12 @@ Public Class geolocation
     Public Function ipv4toipv4code(ByVal input As String) As String
         'ipnum = (first ipv4 * 16777216) + (second ipv4 * 65536) + (third ipv4 * 256) + (fourth ipv4 * 1)
 
-        Dim search_result As String = ""
         Dim ipnum As Long
 
-        Dim ip4_1() As String = input.Split(".")
-        ipnum = (CDbl(ip4_1(0)) * 16777216) + (CDbl(ip4_1(1)) * 65536) + (CDbl(ip4_1(2)) * 256) + (CDbl(ip4_1(3)) * 1)
+        Dim octets() As String = input.Split(".")
+        ipnum = (CDbl(octets(0)) * 16777216) + (CDbl(octets(1)) * 65536) + (CDbl(octets(2)) * 256) + (CDbl(octets(3)) * 1)
 
-        search_result = CStr(ipnum)
-
-        Return search_result
+        Return CStr(ipnum)
     End Function
 
     Public Sub datatable_reprocess_table_with_filter_source(ByVal x As Xml.Linq.XElement)
