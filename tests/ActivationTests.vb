@@ -1,4 +1,4 @@
-''' <summary>Job 3: Help > Activation sends the key to the licence service, which refuses it.</summary>
+''' <summary>Help > Activation sends the key to the licence service, which refuses it.</summary>
 Public Class ActivationTests
 
     Private Function Activate(ByVal key As String) As String

@@ -1,4 +1,4 @@
-''' <summary>Job 14: the event viewer pages, filters and exports the logs, and its manager deletes them.</summary>
+''' <summary>The event viewer pages, filters and exports the logs, and its manager deletes them.</summary>
 Public Class EventViewerTests
     Private Const archive As String = "Mon, December 14, 2026, 10-00-00 AM"
     Private ReadOnly first_entry As New DateTime(2026, 12, 15, 8, 0, 0)

@@ -1,4 +1,4 @@
-''' <summary>Job 15: the geolocation window.</summary>
+''' <summary>The geolocation window.</summary>
 Public Class GeolocationTests
 
     ''' <summary>The menu item stays hidden, so the window is opened as its handler opens it.</summary>

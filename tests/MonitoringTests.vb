@@ -1,7 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
 
-''' <summary>Jobs 8 and 9: each activated tile checks its target and reports; alerts after error_counter failures.</summary>
+''' <summary>Each activated tile checks its target and reports; alerts after error_counter failures.</summary>
 Public Class MonitoringTests
 
     Private Function EventLog(ByVal main As Form1) As ListView

@@ -1,7 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
 
-''' <summary>Jobs 5, 6, 7, 10, 11 and 16: the profile editor, the tile menus, the Window menu and the IP tools.</summary>
+''' <summary>The profile editor, the tile menus, the Window menu and the IP tools.</summary>
 Public Class ProfileTests
 
     Private Function SavedTables(ByVal file As String) As String()

@@ -1,4 +1,4 @@
-''' <summary>Jobs 12 and 13: the settings dialog and its geolocation database page.</summary>
+''' <summary>The settings dialog and its geolocation database page.</summary>
 Public Class SettingsTests
 
     <Fact>

@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Jobs 1, 2, 4 and 18: start, the demo start dialog, About and the exit prompt.</summary>
+''' <summary>Start, the demo start dialog, About and the exit prompt.</summary>
 Public Class StartTests
 
     <Fact>
